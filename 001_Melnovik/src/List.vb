@@ -1,0 +1,2 @@
+Class List(Of valType, textType, itemType)
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmControl
+	Inherits System.Windows.Forms.Form
+
+	Friend WithEvents TimerTid As Timer
+	Friend WithEvents gbProgramStatus As GroupBox
+	Friend WithEvents gbBloker As GroupBox
+	Friend WithEvents btnBlokerAutomatik As Button
+	Friend WithEvents btnBlokerTimeslag As Button
+	Friend WithEvents btnProgramStop As Button
+	Friend WithEvents rtxStatus As RichTextBox
+	Friend WithEvents lblCurrentDateTime As Label
+	Friend WithEvents PicAutomatikBlokeret As PictureBox
+	Friend WithEvents picTimeslagBlokeret As PictureBox
+	Friend WithEvents gbUdgangStatus As GroupBox
+	Friend WithEvents btnUdgange As Button
+	Friend WithEvents livUdgangStatus As ListView
+	Friend WithEvents livProgrammer As ListView
+	Friend WithEvents lblNaesteStart As Label
+	Friend WithEvents lblNaesteProgram As Label
+	Friend WithEvents lblIgangStart As Label
+	Friend WithEvents lblIgangSlut As Label
+	Friend WithEvents lblIgangProgram As Label
+	Friend WithEvents lblNaeste As Label
+	Friend WithEvents lblIgang As Label
+	Friend WithEvents btnProgramStart As Button
+	Friend WithEvents picUdgangBlokeret As PictureBox
+	Friend WithEvents btnStopAlt As Button
+	Friend WithEvents ProgrammerToolStripMenuItem As ToolStripMenuItem
+	Friend WithEvents RingeprogrammerToolStripMenuItem As ToolStripMenuItem
+	Friend WithEvents KlokkespilToolStripMenuItem As ToolStripMenuItem
+	Friend WithEvents UdgangeToolStripMenuItem As ToolStripMenuItem
+	Friend WithEvents UdgKlokkerToolStripMenuItem As ToolStripMenuItem
+	Friend WithEvents UdgLugerToolStripMenuItem As ToolStripMenuItem
+	Friend WithEvents UdgTårnurToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents UdgFasteToolStripMenuItem As ToolStripMenuItem
+	Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+	Friend WithEvents lblDemo As Label
+	Friend WithEvents picAltBlokeret As PictureBox
+    Friend WithEvents ForbindelsestraceToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents IndsætTypeOgSerienrToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents StatusvindueToolStripMenuItem As ToolStripMenuItem
+	Friend WithEvents OpenFileDialog As OpenFileDialog
+	Friend WithEvents VisDP2000LogToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents MidlertidigComportToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents KlokkekoncertToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents KoncertStartToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents KoncertStartUdenÅbenLugerToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents KoncertStartmedÅbenLugerToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents KoncertStopToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents KoncertSpilFraMIDIToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents KoncertSpilFrakeyboardToolStripMenuItem As ToolStripMenuItem
+	Friend WithEvents MålingAfSignalstyrkeToolStripMenuItem As ToolStripMenuItem
+	Friend WithEvents AdapterKonfigurationToolStripMenuItem As ToolStripMenuItem
+	Friend WithEvents EmuleringslogToolStripMenuItem As ToolStripMenuItem
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmTimeslag
+    Inherits System.Windows.Forms.Form
+
+End Class
