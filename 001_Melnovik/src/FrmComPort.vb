@@ -30,7 +30,7 @@ Public Class FrmComPort
     Private Sub Sub_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         'Vis vejledning, hvis F1 eller Help-knap bliver trykket ned
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, eHjaelpeNoegle.COMPORT)
+            VisHjaelp(Me, bmHjaelp.frmComPort)
             e.Handled = True
         End If
 

@@ -36,6 +36,7 @@ Partial Class FrmCommunication
         Me.btnConnect = New System.Windows.Forms.Button()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.btnModuleIP = New System.Windows.Forms.Button()
+        Me.btnDP2001 = New System.Windows.Forms.Button()
         Me.txtLANaddress = New System.Windows.Forms.TextBox()
         Me.txtMelnovikLANport = New System.Windows.Forms.TextBox()
         Me.Label6 = New System.Windows.Forms.Label()
@@ -101,6 +102,7 @@ Partial Class FrmCommunication
         Me.boxTCP.Controls.Add(Me.btnConnect)
         Me.boxTCP.Controls.Add(Me.Label4)
         Me.boxTCP.Controls.Add(Me.btnModuleIP)
+        Me.boxTCP.Controls.Add(Me.btnDP2001)
         Me.boxTCP.Controls.Add(Me.txtLANaddress)
         Me.boxTCP.Controls.Add(Me.txtMelnovikLANport)
         Me.boxTCP.Controls.Add(Me.Label6)
@@ -133,6 +135,12 @@ Partial Class FrmCommunication
         resources.ApplyResources(Me.btnModuleIP, "btnModuleIP")
         Me.btnModuleIP.Name = "btnModuleIP"
         Me.btnModuleIP.UseVisualStyleBackColor = False
+        '
+        'btnDP2001
+        '
+        resources.ApplyResources(Me.btnDP2001, "btnDP2001")
+        Me.btnDP2001.Name = "btnDP2001"
+        Me.btnDP2001.UseVisualStyleBackColor = True
         '
         'txtLANaddress
         '
@@ -216,6 +224,7 @@ Partial Class FrmCommunication
     Friend WithEvents btnConnect As Button
     Friend WithEvents Label4 As Label
     Friend WithEvents btnModuleIP As Button
+    Friend WithEvents btnDP2001 As Button
     Friend WithEvents txtLANaddress As TextBox
     Friend WithEvents txtMelnovikLANport As TextBox
     Friend WithEvents Label6 As Label

@@ -445,7 +445,7 @@ Public Class FrmCommunication
 
     End Sub
 
-    Private Sub btnDP2001_Click(sender As Object, e As EventArgs)
+    Private Sub btnDP2001_Click(sender As Object, e As EventArgs) Handles btnDP2001.Click
         Dim intBtnName As Integer
         Dim strBtns As String
 

@@ -162,9 +162,9 @@ Partial Module GenerelleFunktionerFiler
                                 ' "1A2B3C4D". Duplicates are kept.
                                 PubIni.VidPid.Add(Linie(1) & Linie(2))
                             Case "DIAPRINTCLIENTID"
-                                PubIni.DiaprintClientID = Linie(1)
+                                PubIni.BrimenoClientID = Linie(1)
                             Case "DIAPRINTCLIENTKEY"
-                                PubIni.DiaprintClientKey = Linie(1)
+                                PubIni.BrimenoClientKey = Linie(1)
                             Case "PELNOVANENDPOINT"
                                 PubIni.PelnoVanEndPoint = Linie(1)
                         End Select
@@ -324,8 +324,8 @@ Partial Module GenerelleFunktionerFiler
         Next
         ' These are written even when empty. "Key," reads back as two fields, so the load still
         ' accepts them.
-        Linie += "DiaprintClientID," + PubIni.DiaprintClientID + vbNewLine
-        Linie += "DiaprintClientKey," + PubIni.DiaprintClientKey + vbNewLine
+        Linie += "DiaprintClientID," + PubIni.BrimenoClientID + vbNewLine
+        Linie += "DiaprintClientKey," + PubIni.BrimenoClientKey + vbNewLine
         Linie += "PelnoVanEndPoint," + PubIni.PelnoVanEndPoint + vbNewLine
         Try
             ' The folder is created first so the write has a place to go. Passing False overwrites

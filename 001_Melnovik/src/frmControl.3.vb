@@ -933,6 +933,157 @@ Partial Public Class frmControl
         End If
 
     End Sub
+
+    ' Tegnsættet på linjen: "¤" i CRC-halen er én byte (&HA4).
+    Private Shared ReadOnly DP2000Tegnsaet As System.Text.Encoding = System.Text.Encoding.GetEncoding(1252)
+
+    ''' <summary>
+    ''' Sends the frame in e.Argument ("{...}") over PubComport (mode 1) or the TCP stream (modes 2
+    ''' and 3) and puts the reply "{...}" in e.Result. With HW.CommVersion 1 both frames end with "¤"
+    ''' and the CRC-16/ARC of the frame as 4 hex digits, which is checked and stripped here. A reply
+    ''' with a wrong CRC, or no reply while CRC is used, sends the frame again, at most MaxForsoeg
+    ''' times. A timeout or a reply that stays wrong throws, and RunWorkerCompleted shows 103.
+    ''' </summary>
+    Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs) _
+    Handles BackgroundWorker1.DoWork
+        Const MaxForsoeg As Integer = 3
+        Dim Worker As BackgroundWorker = CType(sender, BackgroundWorker)
+        Dim Kommando As String = CStr(e.Argument)
+        Dim MedCRC As Boolean = PubData.HW.CommVersion <> 0
+        Dim Data() As Byte = DP2000Tegnsaet.GetBytes(Kommando)
+        Dim Fejl As String = ""
+
+        If MedCRC Then Data = DP2000Tegnsaet.GetBytes(Kommando & "¤" & BeregnCRC(Data, Data.Length))
+
+        Try
+            For Forsoeg As Integer = 1 To MaxForsoeg
+                SkrivKommLinie("-> " & DP2000Tegnsaet.GetString(Data), Color.Blue)
+                SendData(Data)
+                If Kommando.StartsWith("{CFWRIT") Then Thread.Sleep(PubData.HW.PauseEfterCFWRIT)
+
+                Dim Laengde As Integer
+                Try
+                    Laengde = ModtagSvar(Worker, MedCRC)
+                Catch ex As TimeoutException When MedCRC
+                    ' DP2000 svarer ikke på en ramme, hvis CRC ikke passer
+                    PubAntalCRCFejlSend += 1
+                    Fejl = ex.Message
+                    SkrivKommLinie("!! " & Fejl, Color.Red)
+                    Continue For
+                End Try
+                If Laengde < 0 Then
+                    e.Cancel = True
+                    Return
+                End If
+
+                SkrivKommLinie("<- " & DP2000Tegnsaet.GetString(TcpBuffer, 0, TcpIndex), Color.Green)
+                Dim Svar As String = DP2000Tegnsaet.GetString(TcpBuffer, 0, Laengde)
+                If Not MedCRC OrElse DP2000Tegnsaet.GetString(TcpBuffer, Laengde, 5) = "¤" & BeregnCRC(TcpBuffer, Laengde) Then
+                    e.Result = Svar
+                    Return
+                End If
+                PubAntalCRCFejlModtag += 1
+                Fejl = "CRC " & Svar
+                SkrivKommLinie("!! " & Fejl, Color.Red)
+            Next
+        Catch ex As Exception When Worker.CancellationPending
+            e.Cancel = True
+            Return
+        End Try
+
+        PubAntalHeleTransFejlSend += 1
+        Throw New IO.IOException(Fejl)
+    End Sub
+
+    ''' <summary>
+    ''' Writes the frame at once when it is at most HW.MaxBlockWrite bytes, else in pieces of
+    ''' HW.MaxPortWrite bytes with HW.MaxBlockWriteSleep ms between them; then waits HW.PortSleep ms.
+    ''' </summary>
+    Private Sub SendData(Data() As Byte)
+        Dim Blok As Integer = Data.Length
+        If Data.Length > PubData.HW.MaxBlockWrite And PubData.HW.MaxPortWrite > 0 Then Blok = PubData.HW.MaxPortWrite
+        Dim Pos As Integer = 0
+
+        Do While Pos < Data.Length
+            Dim Antal As Integer = Math.Min(Blok, Data.Length - Pos)
+            If PubCommunicationmode = 1 Then
+                PubComport.Write(Data, Pos, Antal)
+            Else
+                PubTcpClient.GetStream.Write(Data, Pos, Antal)
+            End If
+            Pos += Antal
+            If Pos < Data.Length Then Thread.Sleep(PubData.HW.MaxBlockWriteSleep)
+        Loop
+        Thread.Sleep(PubData.HW.PortSleep)
+    End Sub
+
+    ''' <summary>
+    ''' Reads the reply into TcpBuffer until its closing "}" and, with CRC, the 5 bytes after it.
+    ''' Returns the length of the frame up to and with "}", or -1 when the worker is cancelled.
+    ''' Throws TimeoutException after MaxNulBytes (serial, 1 ms apart) or MaxNulTCPBytes (TCP,
+    ''' DP2001Delay ms apart) empty reads in a row.
+    ''' </summary>
+    Private Function ModtagSvar(Worker As BackgroundWorker, MedCRC As Boolean) As Integer
+        Dim AntalNul As Integer = 0
+        Dim Slut As Integer = -1
+
+        If TcpBuffer Is Nothing Then ReDim TcpBuffer(4095)
+        TcpIndex = 0
+        Do
+            If Worker.CancellationPending Then Return -1
+            If TcpIndex = TcpBuffer.Length Then ReDim Preserve TcpBuffer(2 * TcpBuffer.Length - 1)
+
+            Dim Antal As Integer = 0
+            If PubCommunicationmode = 1 Then
+                If PubComport.BytesToRead > 0 Then Antal = PubComport.Read(TcpBuffer, TcpIndex, TcpBuffer.Length - TcpIndex)
+            ElseIf PubTcpClient.Available > 0 Then
+                Antal = PubTcpClient.GetStream.Read(TcpBuffer, TcpIndex, TcpBuffer.Length - TcpIndex)
+            ElseIf PubTcpClient.Client.Poll(0, Net.Sockets.SelectMode.SelectRead) AndAlso PubTcpClient.Available = 0 Then
+                Throw New IO.IOException("DP2000 closed the connection")
+            End If
+
+            If Antal = 0 Then
+                AntalNul += 1
+                If AntalNul > If(PubCommunicationmode = 1, MaxNulBytes, MaxNulTCPBytes) Then
+                    Throw New TimeoutException("No reply from DP2000")
+                End If
+                Thread.Sleep(If(PubCommunicationmode = 1, 1, DP2001Delay))
+            Else
+                AntalNul = 0
+                If Slut < 0 Then
+                    Slut = Array.IndexOf(TcpBuffer, CByte(AscW("}")), TcpIndex, Antal)
+                    If Slut >= 0 Then Slut += 1
+                End If
+                TcpIndex += Antal
+            End If
+        Loop Until Slut >= 0 AndAlso TcpIndex >= Slut + If(MedCRC, 5, 0)
+
+        Return Slut
+    End Function
+
+    ''' <summary>
+    ''' CRC-16/ARC (polynomial &amp;H8005 reflected = &amp;HA001, start 0, no final xor) of the first
+    ''' Antal bytes, as 4 upper-case hex digits. "{COMVER}" gives 7EEB.
+    ''' </summary>
+    Private Shared Function BeregnCRC(Data() As Byte, Antal As Integer) As String
+        Dim Crc As Integer = 0
+        For i As Integer = 0 To Antal - 1
+            Crc = Crc Xor Data(i)
+            For b As Integer = 1 To 8
+                If (Crc And 1) <> 0 Then Crc = (Crc >> 1) Xor &HA001 Else Crc >>= 1
+            Next
+        Next
+        Return Crc.ToString("X4")
+    End Function
+
+    ''' <summary>
+    ''' One line with the time to Bellcomm.log and the trace window, when either is on.
+    ''' </summary>
+    Private Sub SkrivKommLinie(Tekst As String, Farve As Color)
+        If PubCommlogAktiveret Or PubCommTraceAktiveret Then
+            SkrivCommLogTrace(Format(Now, "HH:mm:ss.fff") & " " & Tekst & vbNewLine, Farve)
+        End If
+    End Sub
 #End Region
 
 End Class

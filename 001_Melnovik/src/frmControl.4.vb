@@ -353,13 +353,13 @@ Partial Public Class frmControl
             SkrivLog(510, "I", My.Resources.medd0510, (Len(CFWRITkommando) + 9).ToString)
             ' Only CERASE is queued here. The assembled string is kept in CFWRITkommando for
             ' later.
-            IndlaegKommando("CERASE", False)
+            If IndlaegKommando("CERASE", False) = 0 Then FrmProgressBar.Show()
 
         End If
 
     End Sub
 
-    Private Sub SendTilDP2000ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SendTilDP2000ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SendTilDP2000ToolStripMenuItem.Click
 
         Debug.Print(String.Format("Line {0} SendTilDP2000ToolStripMenu ", New StackTrace(New StackFrame(True)).GetFrame(0).GetFileLineNumber()))
 
@@ -396,7 +396,7 @@ Partial Public Class frmControl
         Else
 
             GenerelleFunktionerFiler.SkrivLog(510, "I", My.Resources.medd0510, (Len(CFWRITkommando) + 9).ToString)
-            IndlaegKommando("CERASE", False)
+            If IndlaegKommando("CERASE", False) = 0 Then FrmProgressBar.Show()
 
         End If
 

@@ -253,7 +253,7 @@ Partial Public Class frmControl
 
     End Sub
 
-    Private Sub HentFraDP2000ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub HentFraDP2000ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HentFraDP2000ToolStripMenuItem.Click
 
         ' When the Windows clock has changed, reading the configuration is refused with warning
         ' 1031. This happens before any connection is attempted.
@@ -272,7 +272,7 @@ Partial Public Class frmControl
 
     End Sub
 
-    Private Sub HentLogFraDP2000ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub HentLogFraDP2000ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HentLogFraDP2000ToolStripMenuItem.Click
 
         If Not ProevStartForbindelse() Then
             Exit Sub
@@ -288,7 +288,7 @@ Partial Public Class frmControl
 
     End Sub
 
-    Private Sub TidligereVersionerAfKonfigurationToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub TidligereVersionerAfKonfigurationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TidligereVersionerAfKonfigurationToolStripMenuItem.Click
 
         ' The connection must be stopped before earlier configurations are shown. If stopping
         ' fails, the dialog is not opened.

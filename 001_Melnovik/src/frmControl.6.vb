@@ -11,7 +11,7 @@ Partial Public Class frmControl
 
 #Region "Pricipielle"
 
-    Private Sub HentIndstillingerFraMappeToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub HentIndstillingerFraMappeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HentIndstillingerFraMappeToolStripMenuItem.Click
 
         ' Loading a configuration needs the link stopped; a refusal or a link that stays online
         ' ends the handler.
@@ -111,32 +111,32 @@ Partial Public Class frmControl
     Private Sub OpenFileDialog_HelpRequest(sender As Object, hlpevent As EventArgs) Handles OpenFileDialog.HelpRequest
         VisHjaelp(Me, 1001)
     End Sub
-    Private Sub SendIndstillingerEmailToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SendIndstillingerEmailToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SendIndstillingerEmailToolStripMenuItem.Click
         GenerelleFunktionerFiler.Skrivlog(513, "I", My.Resources.medd0513)
         Resultat = frmSendMail.ShowDialog
     End Sub
 
-    Private Sub KopierIndstillingerTilMappeToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub KopierIndstillingerTilMappeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KopierIndstillingerTilMappeToolStripMenuItem.Click
         Resultat = frmKopierTilMappe.ShowDialog
     End Sub
 
-    Private Sub SletGamleDataToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SletGamleDataToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SletGamleDataToolStripMenuItem.Click
         Resultat = frmVedligehold.ShowDialog
     End Sub
 
-    Private Sub ResetDP2000ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ResetDP2000ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ResetDP2000ToolStripMenuItem.Click
         ' NB: Protokol for start med åben COM skal sikre at der ikke lokes til konfiguration getDP2000data 
         GenerelleData.PubAutostartEfterReset = True
         BackgroundWorker1.RunWorkerAsync("{REBOOT;0}")
         GenerelleFunktionerFiler.Skrivlog(402, "I", "Reboot DP2001 from Melnovik")
     End Sub
 
-    Private Sub FlereDP2000ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub FlereDP2000ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FlereDP2000ToolStripMenuItem.Click
         If Not ProevStopForbindelse() Then Exit Sub
         Resultat = frmFlereDP2000.ShowDialog
     End Sub
 
-    Private Sub SystemindstillingerToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SystemindstillingerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SystemindstillingerToolStripMenuItem.Click
         If Not ProevStopForbindelse() Then Exit Sub
         Resultat = frmInifil.ShowDialog
         ' PubForcerLukning is set before Close so the closing code can read it.
@@ -146,7 +146,7 @@ Partial Public Class frmControl
         End If
     End Sub
 
-    Private Sub AfslutToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AfslutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AfslutToolStripMenuItem.Click
         Close()
     End Sub
 #End Region
@@ -210,7 +210,7 @@ Partial Public Class frmControl
         GenerelleData.PubVisFilnavn = "Bellcomm.log"
         Resultat = frmVisFil.ShowDialog
     End Sub
-    Private Sub VisEmuleringslogToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VisEmuleringslogToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VisEmuleringslogToolStripMenuItem.Click
         GenerelleData.PubVisFilnavn = "Bellemul.log"
         Resultat = frmVisFil.ShowDialog
     End Sub
@@ -274,7 +274,7 @@ Partial Public Class frmControl
 
 #Region "Forhandler"
 
-    Private Sub IndstillingerToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub IndstillingerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IndstillingerToolStripMenuItem.Click
         ' Refused while online with substatus KlokkeKoncert.
         If GenerelleData.PubOnline And GenerelleData.PubOnlineSubStatus = GenerelleData.bmOnlineSubstatus.KlokkeKoncert Then
             GenerelleFunktionerFiler.SkrivFejl(603, "N", My.Resources.medd0603)
@@ -300,7 +300,7 @@ Partial Public Class frmControl
         End If
     End Sub
 
-    Private Sub KonfigurationToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub KonfigurationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KonfigurationToolStripMenuItem.Click
         If GenerelleData.PubOnline Then
             If GenerelleData.PubOnlineSubStatus = GenerelleData.bmOnlineSubstatus.KlokkeKoncert Then
                 GenerelleFunktionerFiler.SkrivFejl(603, "N", My.Resources.medd0603)
@@ -377,8 +377,8 @@ Partial Public Class frmControl
 
     ''' <summary>
     ''' PubCommunicationmode 1 lists the COM ports, 2 sets up the TCP stream, 3 connects over WiFi.
-    ''' Returns False only when listing the ports or the WiFi connect throws, and then COMVER is not
-    ''' queued.
+    ''' Returns False when listing the ports throws or the LAN or WiFi connect fails, and then COMVER
+    ''' is not queued.
     ''' </summary>
     Public Function StartCOMVER(Starttype As String) As Boolean
 
@@ -395,10 +395,10 @@ Partial Public Class frmControl
                     Return False
                 End Try
             Case 2
-                InitializeTcpStream()
+                If Not InitializeTcpStream() Then Return False
             Case 3
                 Try
-                    USBPorts.PubTcpClient.Connect(PubData.WiFi.WiFiAddress, PubData.WiFi.WiFiPort)
+                    GenerelleData.PubTcpClient.Connect(PubData.WiFi.WiFiAddress, PubData.WiFi.WiFiPort)
                 Catch ex As Exception
                     Return False
                 End Try
@@ -412,6 +412,29 @@ Partial Public Class frmControl
     End Function
 
     ''' <summary>
+    ''' LAN (mode 2): connects PubTcpClient to PubData.BellIP unless it is connected already, and
+    ''' empties the receive buffer. A closed TcpClient cannot connect again, so a new one replaces
+    ''' it. A failed connect shows 3550 and returns False.
+    ''' </summary>
+    Private Function InitializeTcpStream() As Boolean
+        Try
+            If GenerelleData.PubTcpClient.Client Is Nothing OrElse Not GenerelleData.PubTcpClient.Connected Then
+                GenerelleData.PubTcpClient.Close()
+                GenerelleData.PubTcpClient = New Net.Sockets.TcpClient
+                GenerelleData.PubTcpClient.Connect(PubData.BellIP.BellIPaddress, CInt(PubData.BellIP.BellIPport))
+            End If
+        Catch ex As Exception
+            GenerelleFunktionerFiler.SkrivFejl(3550, "N", My.Resources.medd3550 & vbCrLf & vbCrLf & My.Resources.medd3550a & vbCrLf & vbCrLf &
+                               My.Resources.medd3550b & vbCrLf & vbCrLf &
+                               My.Resources.medd3550c)
+            Return False
+        End Try
+        ReDim TcpBuffer(4095)
+        TcpIndex = 0
+        Return True
+    End Function
+
+    ''' <summary>
     ''' Returns True at once when already online. In mode 2 a failed connect shows error 3550 and
     ''' leaves through Exit Function with the default value False. The result of StartCOMVER is not
     ''' checked, so True means a start was attempted.
@@ -422,15 +445,7 @@ Partial Public Class frmControl
         If PubCommunicationmode = 1 Then FrmCommunication.InsertComports()
 
         If PubCommunicationmode = 2 Then
-            Try
-                GenerelleData.PubTcpClient.Connect(PubData.BellIP.BellIPaddress, PubData.BellIP.BellIPport)
-            Catch ex As Exception
-                GenerelleFunktionerFiler.SkrivFejl(3550, "N", My.Resources.medd3550 & vbCrLf & vbCrLf & My.Resources.medd3550a & vbCrLf & vbCrLf &
-                                   My.Resources.medd3550b & vbCrLf & vbCrLf &
-                                   My.Resources.medd3550c)
-                Exit Function
-            End Try
-
+            If Not InitializeTcpStream() Then Exit Function
         End If
 
 
@@ -561,7 +576,7 @@ Partial Public Class frmControl
         End If
     End Sub
 
-    Private Sub VisOpstartAfDP2000ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub VisOpstartAfDP2000ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VisOpstartAfDP2000ToolStripMenuItem.Click
         ' NB: Protokol for start med åben DP2000 skal sikre at der ikke lokes til konfiguration getDP2000data 
         If Not ProevStopForbindelse() Then Exit Sub
         ' Both flags are cleared before the startup dialog, the opposite of the reset handler,
@@ -607,13 +622,13 @@ Partial Public Class frmControl
 
     End Sub
 
-    Private Sub StopTårnurToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub StopTårnurToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StopTårnurToolStripMenuItem.Click
         If Not ProevStartForbindelse() Then Exit Sub
 
         IndlaegKommando("BLKTWA", False, "0")
     End Sub
 
-    Private Sub StartTårnurToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub StartTårnurToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StartTårnurToolStripMenuItem.Click
         If Not ProevStartForbindelse() Then Exit Sub
 
         IndlaegKommando("BLKTWA", False, "1")
@@ -623,7 +638,7 @@ Partial Public Class frmControl
     ''' The date is asked for first and then the time. Invalid input asks again, and an empty answer
     ''' leaves that prompt. A skipped date keeps today's date, and a skipped time sends nothing.
     ''' </summary>
-    Private Sub SætDP2000UrToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SætDP2000UrToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SætDP2000UrToolStripMenuItem.Click
         If Not ProevStartForbindelse() Then Exit Sub
         Dim DP As DateTime
         Dim Tid As DateTime
@@ -661,16 +676,16 @@ Partial Public Class frmControl
 
     End Sub
 
-    Private Sub NodetestToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub NodetestToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NodetestToolStripMenuItem.Click
         If Not ProevStartForbindelse() Then Exit Sub
         Resultat = frmNodetest.ShowDialog
     End Sub
 
-    Private Sub UdgtestIndspilningToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub UdgtestIndspilningToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UdgtestIndspilningToolStripMenuItem.Click
         frmUdgangstestIndspil.Show()
     End Sub
 
-    Private Sub UdgtestVisToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub UdgtestVisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UdgtestVisToolStripMenuItem.Click
         frmUdgangstestVis.ShowDialog()
     End Sub
 

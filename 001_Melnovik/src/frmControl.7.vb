@@ -7,7 +7,7 @@ Partial Public Class frmControl
 
 #End Region
 
-  Private Sub DP2000TestToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub DP2000TestToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DP2000TestToolStripMenuItem.Click
 
     'Forsøg at starte aktuel seriel forbindelse
     If Not ProevStartForbindelse() Then Exit Sub
@@ -144,7 +144,7 @@ Partial Public Class frmControl
 
   End Sub
 
-  Private Sub KontrollerForOpdatToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub KontrollerForOpdatToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles KontrollerForOpdatToolStripMenuItem.Click
     Dim XMedd1 As String = My.Resources.Opdatermsg1
     Dim XMedd2 As String = My.Resources.Opdatermsg2
     Dim XMedd3 As String = My.Resources.Opdatermsg3
@@ -189,7 +189,7 @@ Partial Public Class frmControl
 
   End Function
 
-  Private Sub KontrollerForForhandlerhjælpToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub KontrollerForForhandlerhjælpToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles KontrollerForForhandlerhjælpToolStripMenuItem.Click
 
     Resultat = frmKontrollerForhandlerHjælp.ShowDialog()
 

@@ -517,7 +517,7 @@ Partial Public Class frmControl
         End If
         IndsaetUdgange()
     End Sub
-    Private Sub UdgHammerToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub UdgHammerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UdgHammerToolStripMenuItem.Click
         If UdgHammerToolStripMenuItem.Checked Then
             UdgHammerToolStripMenuItem.Checked = False
         Else
@@ -594,7 +594,7 @@ Partial Public Class frmControl
     ''' Starts remote support from the Drivers folder. If the program file is missing, it offers to
     ''' open the download page.
     ''' </summary>
-    Private Sub RemoteSupportToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub RemoteSupportToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RemoteSupportToolStripMenuItem.Click
         Dim Tekst1 As String
         Dim Tekst1a As String
         Dim Tekst2 As String

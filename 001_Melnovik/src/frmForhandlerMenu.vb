@@ -46,7 +46,7 @@ Public Class frmForhandlerMenu
     ''' shared by the Save button and the Save menu item.
     ''' </summary>
     Public Sub Gemdata()
-        Dim MglOverførselSkiftDt As Date
+        Dim MglOverførselSkiftDt As Boolean
         MglOverførselSkiftDt = CheckMglOverførselKalender(HentNu.Date, False)
         ' Ringing programs must not overlap from today until AntalMdr.TilDP2000 months ahead. If
         ' they do, nothing is written.

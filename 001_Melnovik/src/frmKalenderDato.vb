@@ -313,7 +313,7 @@ Public Class frmKalenderDato
         txtDatoTil.Text = FormatInputDato(txtDatoTil.Text)
     End Sub
 
-    Private Sub TxtDagMaaned_Leave(sender As Object, e As EventArgs)
+    Private Sub TxtDagMaaned_Leave(sender As Object, e As EventArgs) Handles txtDagMaaned.Leave
         txtDagMaaned.Text = FormatInputDagMaaned(txtDagMaaned.Text)
     End Sub
 

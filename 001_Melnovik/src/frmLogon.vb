@@ -83,7 +83,7 @@ Public Class frmLogon
             If NyPwd = PubPWBrimenoPgmdefineret Or txtPassw.Text = DanDagsPW(PubData.HW.Installationskode, HentNu, "D") Or txtPassw.Text = DanMaanedsPW(PubData.HW.Installationskode, HentNu, "D") Then
                 LoggetIND = True
                 PubLogonNiveau = bmLogonNiveau.Brimeno
-                Funktion = My.Resources.logonBrimeno
+                Funktion = My.Resources.logonDiaprint
             Else
                 'Undersøg om det er forhandler 
                 NyPwd = KrypterPW(txtPassw.Text, "F")

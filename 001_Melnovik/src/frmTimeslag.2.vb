@@ -14,7 +14,7 @@ Partial Public Class frmTimeslag
         Me.Close()
     End Sub
 
-    Private Sub frmTimeslag_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmTimeslag_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
         Dim J As Integer
         Dim k As Integer
@@ -453,7 +453,7 @@ Partial Public Class frmTimeslag
         txtNavn45.Text = FormatInputTal(txtNavn45.Text, 0)
     End Sub
 
-    Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         ' F1 and the Help key both open the help topic, and marking the key handled stops further
         ' processing.
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
@@ -462,7 +462,7 @@ Partial Public Class frmTimeslag
         End If
     End Sub
 
-    Private Sub frmControl_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmControl_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
         ' Only a plain PrintScreen prints the form. With any modifier held, the key is passed on
         ' unhandled.
         If e.KeyCode = Keys.PrintScreen AndAlso Not (e.Alt) AndAlso Not (e.Control) AndAlso Not (e.Shift) Then

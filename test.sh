@@ -1,0 +1,16 @@
+#!/usr/bin/env bash
+# Builds everything and runs all tests (xunit under Mono, in a virtual X display).
+set -e
+cd "$(dirname "$0")"
+dotnet build Melnovik.sln -nologo -v q -clp:ErrorsOnly
+runner="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
+set +e
+MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" \
+  001_Melnovik/tests/Melnovik.Tests/bin/Debug/net48/Melnovik.Tests.dll \
+  002_PelnoVan/tests/PelnoVan.Tests/bin/Debug/net48/PelnoVan.Tests.dll -noshadow 2>&1 | tee /tmp/xunit.out
+rc=${PIPESTATUS[0]}
+total=$(grep -oE "Total: [0-9]+" /tmp/xunit.out | tail -1 | grep -oE "[0-9]+")
+failed=$(grep -oE "Failed: [0-9]+" /tmp/xunit.out | tail -1 | grep -oE "[0-9]+")
+errors=$(grep -oE "Errors: [0-9]+" /tmp/xunit.out | tail -1 | grep -oE "[0-9]+")
+echo "$(( ${total:-0} - ${failed:-0} )) passed, $(( ${failed:-0} + ${errors:-0} )) failed"
+exit $rc
