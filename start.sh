@@ -7,9 +7,15 @@ top=$(pwd)
 dotnet build 001_Melnovik/src/Melnovik.vbproj -nologo -v q -clp:ErrorsOnly
 if [ -z "$DISPLAY" ]; then
   export DISPLAY=:99
-  xdpyinfo -display :99 >/dev/null 2>&1 || { Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & sleep 1; }
+  xdpyinfo >/dev/null 2>&1 || { Xvfb :99 -screen 0 1280x1024x24 -ac >/dev/null 2>&1 & sleep 1; }
 fi
 mkdir -p 001_Melnovik/run
 cd 001_Melnovik/run
+# Mono's VB file functions make folders of the backslash paths "C:\Brimeno\Melnovik" (ini) and
+# "<data folder>\Brimeno\Melnovik\Cfg" (the install dialog's data folder, here the working folder),
+# while its checks read them as single names: a link of each single name to the folder joins the two.
+for d in 'C:\Brimeno\Melnovik' 'Brimeno\Melnovik\Cfg'; do
+  mkdir -p "${d//\\//}"; [ -e "$d" ] || ln -s "${d//\\//}" "$d"
+done
 export MONO_IOMAP=all
 exec mono "$top/001_Melnovik/src/bin/Debug/net48/Melnovik.exe" "$@"

@@ -60,8 +60,10 @@ Public Class FrmBrugermenu
     End Sub
 
     Public Sub SaetMenuerOgKnapper()
-        GemToolStripMenuItem.Visible = ErFunkTilladt(bmLogonNiveau.SuperBruger, bmFunkkrav.AlleOK, True)
-        btnGem.Visible = GemToolStripMenuItem.Visible
+        ' Visible læses ikke tilbage: den er False, så længe vinduet eller menuen ikke er vist.
+        Dim Gem As Boolean = ErFunkTilladt(bmLogonNiveau.SuperBruger, bmFunkkrav.AlleOK, True)
+        btnGem.Visible = Gem
+        GemToolStripMenuItem.Visible = Gem
         For Each Punkt As ToolStripItem In {KonkreteDatoerToolStripMenuItem, FasteUgeprogrammerToolStripMenuItem, FasteDatoerToolStripMenuItem,
                                             ForskydeligeDatoerToolStripMenuItem, ForskydeligeDageToolStripMenuItem, PaaskedatoerToolStripMenuItem,
                                             KalenderInfoToolStripMenuItem, ToolStripSeparator2}

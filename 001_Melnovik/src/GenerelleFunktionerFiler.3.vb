@@ -149,7 +149,7 @@ Partial Module GenerelleFunktionerFiler
                                 .HW.MaxPortWrite = Str2Tal(CurrentField(10))
                                 .HW.PortSleep = Str2Tal(CurrentField(11))
                                 ' Fields from 12 on are optional. Shorter records get the defaults
-                                ' below. Fields 15 to 17 are not read.
+                                ' below.
                                 If CurrentField.GetUpperBound(0) >= 12 Then
                                     .HW.MaxBytesKonfig = Str2Tal(CurrentField(12))
                                 Else
@@ -164,6 +164,11 @@ Partial Module GenerelleFunktionerFiler
                                     .HW.PauseEfterProgAfbrydelse = Str2Tal(CurrentField(14))
                                 Else
                                     .HW.PauseEfterProgAfbrydelse = 0
+                                End If
+                                If CurrentField.GetUpperBound(0) >= 17 Then
+                                    .HW.MedsendNullerIPGM = Str2Tal(CurrentField(15))
+                                    .HW.CommVersion = Str2Tal(CurrentField(16))
+                                    .HW.CRCErrorSound = Str2Boolean(CurrentField(17))
                                 End If
                                 If CurrentField.GetUpperBound(0) >= 18 Then
                                     .HW.MaxBlockWrite = Str2Tal(CurrentField(18))
@@ -782,8 +787,7 @@ Partial Module GenerelleFunktionerFiler
                                 End If
                                 .DataIndhold.FastUgeMedPeriode = Str2Boolean(CurrentField(1))
                                 If CurrentField.GetUpperBound(0) >= 2 Then .DataIndhold.TimeslagType = Str2Boolean(CurrentField(2))
-                                If CurrentField.GetUpperBound(0) >= 3 Then
-                                End If
+                                If CurrentField.GetUpperBound(0) >= 3 Then .DataIndhold.FlereUdgangeAfunktioner = Str2Boolean(CurrentField(3))
                                 If CurrentField.GetUpperBound(0) >= 4 Then .DataIndhold.ResetSendFirmware= Str2Boolean(CurrentField(4))
 
                         End Select

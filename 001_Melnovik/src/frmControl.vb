@@ -124,6 +124,10 @@ Partial Public Class frmControl
 
         OnlineFarve = Color.Red
         AntenneFarve = Color.Green
+        ' Alle udgangstyper og ringeprogrammerne vises fra start.
+        For Each Punkt As ToolStripMenuItem In {UdgFasteToolStripMenuItem, UdgKlokkerToolStripMenuItem, UdgLugerToolStripMenuItem, UdgTårnurToolStripMenuItem, UdgHammerToolStripMenuItem, RingeprogrammerToolStripMenuItem}
+            Punkt.Checked = True
+        Next
         IndsaetTekster()
         IndsaetUdgange()
         IndsaetProgrammer()

@@ -166,7 +166,7 @@ Public Class frmKontrollerForhandlerHjælp
 				Exit Sub
 			End If
 		Catch ex As Exception
-			SkrivFejl(3509, "E", My.Resources.medd3509, vbNewLine & PubSystemfejlMedd, cstr(Err.Number), Err.Description)
+			SkrivFejl(3509, "E", My.Resources.medd3509 & vbNewLine & PubSystemfejlMedd, CStr(Err.Number), Err.Description, "")
 			DialogResult = Windows.Forms.DialogResult.Cancel
 			Me.Close()
 			Exit Sub

@@ -22,7 +22,7 @@ Public Class frmSendMail
         Dim Tekst As String = My.Resources.sendmailTekst1 & vbCrLf & vbCrLf & My.Resources.sendmailTekst2 & vbCrLf
         Try
             Using Mail As New MailMessage()
-                ' Uden kundens adresse bruges afsenderen fra config-filen.
+                ' Uden kundens adresse bruges afsenderen fra config-filen (nedenfor).
                 If PubData.Bruger.Email <> "" Then Mail.From = New MailAddress(PubData.Bruger.Email)
                 Mail.To.Add(txtTil.Text)
                 Mail.Subject = Me.Text & " - " & PubData.Bruger.Shortname
@@ -37,8 +37,23 @@ Public Class frmSendMail
                 If PubData.Bruger.Tlf <> "" Then Tekst &= PubData.Bruger.Tlf & vbCrLf
                 Mail.Body = Tekst
                 Using Smtp As New SmtpClient()
-                    ' En afhentningsmappe skal findes, før der kan lægges mails i den.
-                    If Smtp.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory Then My.Computer.FileSystem.CreateDirectory(Smtp.PickupDirectoryLocation)
+                    ' Indstillingerne sættes her fra config-filen, da ikke alle runtimes (Mono)
+                    ' overfører dem til SmtpClient selv.
+                    Dim Opsaetning = TryCast(Configuration.ConfigurationManager.GetSection("system.net/mailSettings/smtp"), Net.Configuration.SmtpSection)
+                    If Opsaetning IsNot Nothing Then
+                        Smtp.DeliveryMethod = Opsaetning.DeliveryMethod
+                        If Opsaetning.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory Then
+                            ' En afhentningsmappe skal findes, før der kan lægges mails i den.
+                            Smtp.PickupDirectoryLocation = Opsaetning.SpecifiedPickupDirectory.PickupDirectoryLocation
+                            My.Computer.FileSystem.CreateDirectory(Smtp.PickupDirectoryLocation)
+                        ElseIf Opsaetning.Network.Host <> "" Then
+                            Smtp.Host = Opsaetning.Network.Host
+                            Smtp.Port = Opsaetning.Network.Port
+                            Smtp.EnableSsl = Opsaetning.Network.EnableSsl
+                            If Opsaetning.Network.UserName <> "" Then Smtp.Credentials = New Net.NetworkCredential(Opsaetning.Network.UserName, Opsaetning.Network.Password)
+                        End If
+                        If Mail.From Is Nothing Then Mail.From = New MailAddress(Opsaetning.From)
+                    End If
                     Smtp.Send(Mail)
                 End Using
             End Using

@@ -571,7 +571,7 @@ Slutning:
                     End If
                     ' Records the last date in the table as the last uploaded calendar date, even
                     ' when that entry was of type E and was not written.
-                    PubAktuelleDatoer.SidsteKalDatoUpload = PubKalenderTabelDato(PubKalenderTabelDato.GetUpperBound(0))
+                    If PubKalenderTabelDato.GetLength(0) > 0 Then PubAktuelleDatoer.SidsteKalDatoUpload = PubKalenderTabelDato(PubKalenderTabelDato.GetUpperBound(0))
                 Else
                     ' Without calendar months to send, the last uploaded calendar date is set to
                     ' PubMinDate.

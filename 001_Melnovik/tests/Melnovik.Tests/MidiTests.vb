@@ -24,7 +24,7 @@ Public Class MidiTests
     End Function
 
     Private Shared Function Tid(T As Integer) As String
-        Dim S = ChrW(T And &H7F)
+        Dim S As String = ChrW(T And &H7F)
         T >>= 7
         While T > 0
             S = ChrW((T And &H7F) Or &H80) & S
@@ -87,8 +87,8 @@ Public Class MidiTests
         Assert.Equal({"AN50@0/300", "AN52@500/300", "AN54@1000/300", "AN55@2000/300"}, Noder())
         Assert.Equal(4, PubMIDIInfo.AntalNoder)
         Assert.Equal(3000, PubMIDIInfo.Varighed)
-        Assert.Contains(My.Resources.midiNodenFindesIkke, PubMIDIInfo.Visning)
-        Assert.Contains(String.Format(My.Resources.midiAntalNoderIaltDobbelt, 1), PubMIDIInfo.Visning)
+        Assert.Contains(Melnovik.My.Resources.midiNodenFindesIkke, PubMIDIInfo.Visning)
+        Assert.Contains(String.Format(Melnovik.My.Resources.midiAntalNoderIaltDobbelt, 1), PubMIDIInfo.Visning)
     End Sub
 
     <Fact>

@@ -1,4 +1,0 @@
-' GAP PLACEHOLDER: replace with the real form, then delete this file.
-Public Class frmNodetest
-    Inherits Form
-End Class
