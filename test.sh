@@ -9,8 +9,7 @@ MONO_IOMAP=all timeout 1800 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runne
   001_Melnovik/tests/Melnovik.Tests/bin/Debug/net48/Melnovik.Tests.dll \
   002_PelnoVan/tests/PelnoVan.Tests/bin/Debug/net48/PelnoVan.Tests.dll -noshadow 2>&1 | tee /tmp/xunit.out
 rc=${PIPESTATUS[0]}
-total=$(grep -oE "Total: [0-9]+" /tmp/xunit.out | tail -1 | grep -oE "[0-9]+")
-failed=$(grep -oE "Failed: [0-9]+" /tmp/xunit.out | tail -1 | grep -oE "[0-9]+")
-errors=$(grep -oE "Errors: [0-9]+" /tmp/xunit.out | tail -1 | grep -oE "[0-9]+")
+sum() { grep -E "Total: +[0-9]+" /tmp/xunit.out | grep -oE "$1: +[0-9]+" | grep -oE "[0-9]+" | awk '{s+=$1} END {print s+0}'; }
+total=$(sum Total); failed=$(sum Failed); errors=$(sum Errors)
 echo "$(( ${total:-0} - ${failed:-0} )) passed, $(( ${failed:-0} + ${errors:-0} )) failed"
 exit $rc
