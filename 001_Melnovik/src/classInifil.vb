@@ -60,6 +60,8 @@ Friend Class classInifil
                 Return My.Resources.dataPorteTilBrug4
             Case PorteTilBrugType.SpecifiedVidPid
                 Return My.Resources.dataPorteTilBrug5
+            Case PorteTilBrugType.MelnovikIP
+                Return My.Resources.dataPorteTilBrug6
             ' An enum variable can hold any integer, so a value not listed above, such as one read
             ' from the file, gets the unknown text instead of failing.
             Case Else

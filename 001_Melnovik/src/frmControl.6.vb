@@ -413,12 +413,14 @@ Partial Public Class frmControl
 
     ''' <summary>
     ''' LAN (mode 2): connects PubTcpClient to PubData.BellIP unless it is connected already, and
-    ''' empties the receive buffer. A closed TcpClient cannot connect again, so a new one replaces
-    ''' it. A failed connect shows 3550 and returns False.
+    ''' empties the receive buffer. A closed TcpClient, or one whose other end has closed (readable
+    ''' with nothing to read), cannot be used again, so a new one replaces it. A failed connect
+    ''' shows 3550 and returns False.
     ''' </summary>
     Private Function InitializeTcpStream() As Boolean
         Try
-            If GenerelleData.PubTcpClient.Client Is Nothing OrElse Not GenerelleData.PubTcpClient.Connected Then
+            If GenerelleData.PubTcpClient.Client Is Nothing OrElse Not GenerelleData.PubTcpClient.Connected OrElse
+               (GenerelleData.PubTcpClient.Client.Poll(0, Net.Sockets.SelectMode.SelectRead) AndAlso GenerelleData.PubTcpClient.Available = 0) Then
                 GenerelleData.PubTcpClient.Close()
                 GenerelleData.PubTcpClient = New Net.Sockets.TcpClient
                 GenerelleData.PubTcpClient.Connect(PubData.BellIP.BellIPaddress, CInt(PubData.BellIP.BellIPport))

@@ -583,7 +583,7 @@ Partial Public Class frmControl
     ''' </summary>
     Private Sub FrmControl_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         PubfrmControlShown = True
-        VisStatus()
+        If PubData.Visning.StartStatus Then VisStatus()
     End Sub
 
     Private Sub TCPConfigToolStripMenuItem_Click(sender As Object, e As EventArgs)

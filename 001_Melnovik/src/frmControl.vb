@@ -145,7 +145,6 @@ Partial Public Class frmControl
         SaetMenuerOgKnapper()
 
         If PubData.HW.StartComm = 1 Then StartCOMVER("START")
-        If PubData.Visning.StartStatus Then VisStatus()
     End Sub
 
     ''' <summary>Vinduets tekster, som afhænger af konfigurationen.</summary>
