@@ -252,9 +252,15 @@ Partial Public Class frmControl
                 PubStarterDvale = True
                 If PubOnline Then
                     CloseConnection(CStr(CommunicationVaerdier.Selve))
+                    PubOnline = False
                     PubLukketAfDvale = True
                 End If
             Case PowerModes.Resume
+                ' Forbindelsen åbnes igen; TimerKommando sender derefter COMVER.
+                If PubLukketAfDvale Then
+                    If PubCommunicationmode = 1 Then FrmCommunication.InsertComports()
+                    If PubCommunicationmode = 2 Then InitializeTcpStream()
+                End If
                 PubStarterDvale = False
         End Select
     End Sub

@@ -273,7 +273,7 @@ Public Class LinkTests
         Assert.Empty(Meddelelser)
     End Sub
 
-    ' En DP2000 der svarer på hver ramme med Svar (eller intet).
+    ' En DP2000 der svarer på hver ramme med Svar ("" intet svar, Nothing: lukker forbindelsen).
     Private Function FalskDP2000(Svar As String) As Integer
         Dim Lytter As New TcpListener(IPAddress.Loopback, 0)
         Lytter.Start()
@@ -281,6 +281,7 @@ Public Class LinkTests
                                 Dim Klient = Lytter.AcceptTcpClient()
                                 Dim Buf(4095) As Byte
                                 Do While Klient.GetStream().Read(Buf, 0, Buf.Length) > 0
+                                    If Svar Is Nothing Then Klient.Close() : Exit Do
                                     If Svar <> "" Then Klient.GetStream().Write(System.Text.Encoding.GetEncoding(1252).GetBytes(Svar), 0, Svar.Length)
                                 Loop
                             End Sub) With {.IsBackground = True}
@@ -300,6 +301,20 @@ Public Class LinkTests
         Assert.Equal(Hele + 1, PubAntalHeleTransFejlSend)
         Assert.Equal({103}, Meddelelser)
         Assert.False(PubOnline)
+    End Sub
+
+    <Fact>
+    Public Sub LukketForbindelse_103OgNyForbindelseVedStart()
+        Dim Port = PubData.BellIP.BellIPport
+        PubData.BellIP.BellIPport = FalskDP2000(Nothing).ToString
+        Koer()
+        F.StartCOMVER("MANUEL")
+        Koer()
+        Assert.Equal({103}, Meddelelser)
+
+        PubData.BellIP.BellIPport = Port
+        Forbind()
+        Assert.Equal({103, 305}, Meddelelser)
     End Sub
 
     <Fact>
