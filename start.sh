@@ -5,6 +5,7 @@ set -e
 cd "$(dirname "$0")"
 top=$(pwd)
 dotnet build 001_Melnovik/src/Melnovik.vbproj -nologo -v q -clp:ErrorsOnly
+dotnet build stubs/DP2000/DP2000Stub.vbproj -nologo -v q -clp:ErrorsOnly
 if [ -z "$DISPLAY" ]; then
   export DISPLAY=:99
   xdpyinfo >/dev/null 2>&1 || { Xvfb :99 -screen 0 1280x1024x24 -ac >/dev/null 2>&1 & sleep 1; }
@@ -17,5 +18,8 @@ cd 001_Melnovik/run
 for d in 'C:\Brimeno\Melnovik' 'Brimeno\Melnovik\Cfg'; do
   mkdir -p "${d//\\//}"; [ -e "$d" ] || ln -s "${d//\\//}" "$d"
 done
+# The controller stand-in on 127.0.0.1:8234 (the model configuration's address), unless one runs.
+(echo > /dev/tcp/127.0.0.1/8234) 2>/dev/null ||
+  { mono "$top/stubs/DP2000/bin/Debug/net48/DP2000Stub.exe" 8234 > dp2000stub.log 2>&1 & }
 export MONO_IOMAP=all
 exec mono "$top/001_Melnovik/src/bin/Debug/net48/Melnovik.exe" "$@"
