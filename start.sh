@@ -6,6 +6,8 @@ cd "$(dirname "$0")"
 top=$(pwd)
 dotnet build 001_Melnovik/src/Melnovik.vbproj -nologo -v q -clp:ErrorsOnly
 dotnet build stubs/DP2000/DP2000Stub.vbproj -nologo -v q -clp:ErrorsOnly
+# Stand-in for the Windows call SetThreadExecutionState, loaded by Mono beside the exe.
+gcc -shared -fPIC -o 001_Melnovik/src/bin/Debug/net48/libkernel32.so stubs/kernel32/kernel32.c
 if [ -z "$DISPLAY" ]; then
   export DISPLAY=:99
   xdpyinfo >/dev/null 2>&1 || { Xvfb :99 -screen 0 1280x1024x24 -ac >/dev/null 2>&1 & sleep 1; }

@@ -30,8 +30,9 @@ Module GenerelleFunktionerMIDI
     ''' Fills PubMIDIInfo from the file. Vis = True (for frmVisMIDI) uses every track and writes the
     ''' listing in Visning. Vis = False lets the user choose in frmMIDISpor when more than one track
     ''' has notes; Cancel there returns False and leaves PubMIDIInfo as it was. Notes with no "AN"
-    ''' function in the configuration are left out, and so is a note that another used track
-    ''' strikes at the same time. A file that cannot be read as MIDI gives message 3280 and False.
+    ''' function in the configuration are left out, and so is the same note struck again at the
+    ''' same time (e.g. by another used track). A file that cannot be read as MIDI gives message
+    ''' 3280 and False.
     ''' </summary>
     Friend Function IndlaesMIDIfil(Filnavn As String, Vis As Boolean) As Boolean
         Dim Fil As MidiFile

@@ -66,6 +66,9 @@ Public Class frmUdgangstestIndspil
    Private Sub frmUdgangstestIndspil_Load(sender As Object, e As EventArgs) Handles MyBase.Load
       Dim YesNo As Integer
 
+      glTimerKommandoInterval = frmControl.TimerKommando.Interval
+      glTimerTidInterval = frmControl.TimerTid.Interval
+
       ' In simulation mode the form closes before Instrument is created.
       If PubData.HW.Simulation Then
          YesNo = SkrivFejl(3540, "I", My.Resources.medd3540, "", "", "")
@@ -76,9 +79,6 @@ Public Class frmUdgangstestIndspil
 
 
       Timer1.Enabled = False
-
-      glTimerKommandoInterval = frmControl.TimerKommando.Interval
-      glTimerTidInterval = frmControl.TimerTid.Interval
       '
       '----  Lydinput enhedsnavn     --
       '
