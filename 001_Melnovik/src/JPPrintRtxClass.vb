@@ -188,6 +188,8 @@ Module JPPrintRtxClass
                 Next
 
                 Sidenr = 0
+                ' Mono's PrintDialog wraps the document's controller; a preview would then print.
+                JPDocument.PrintController = New StandardPrintController
                 If Preview Then
                     JPPrintPreviewDialog.Document = JPDocument
                     JPPrintPreviewDialog.ShowDialog()
