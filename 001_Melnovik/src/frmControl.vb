@@ -233,7 +233,7 @@ Partial Public Class frmControl
 
     Private Sub SaetStyrke(Felter() As Label, Styrke As Integer, Farve As Color)
         For i As Integer = 0 To Felter.GetUpperBound(0)
-            Felter(i).BackColor = If(i < Styrke, Farve, SystemColors.Control)
+            Felter(i).BackColor = If(i < Styrke, Farve, SystemColors.Window)
         Next
     End Sub
 
