@@ -634,9 +634,6 @@ Public Class frmForhandlerMenu
 
 
         Debug.Print(String.Format("Line {0} frmForhandlermenu Dan_Konfig_Haandterminal", New System.Diagnostics.StackTrace(New System.Diagnostics.StackFrame(True)).GetFrame(0).GetFileLineNumber))
-        ' This overwrites the first remote's name in the shared data every time the text is built,
-        ' not just in the displayed text.
-        If PubData.Remote IsNot Nothing AndAlso PubData.Remote.Length > 0 Then PubData.Remote(0).Navn = "Hand"
         If PubData.Remote IsNot Nothing Then
             rtxKonfiguration.SelectionFont = New System.Drawing.Font(rtxKonfiguration.Font, FontStyle.Bold)
             rtxKonfiguration.SelectionTabs = New Integer() {5, 40, 100}

@@ -289,6 +289,11 @@ Public Class EditorTests
         F.OK_Button.PerformClick()
         Assert.Equal(DialogResult.OK, F.DialogResult)
 
+        ' Forhandlermenuens tekst viser navnet og lader det være.
+        Using M As New frmForhandlerMenu
+            M.Dan_Konfig_Haandterminal()
+            Assert.Contains("Kirkens", M.rtxKonfiguration.Text)
+        End Using
         Dim DP2000 = GemOgGenstart()
         Assert.Equal("Kirkens", PubData.Remote(0).Navn)
         Assert.Equal(0, PubData.BrugesProgramIRemote("P001"))
