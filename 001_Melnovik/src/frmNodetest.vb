@@ -97,6 +97,11 @@ Public Class frmNodetest
     Private Sub frmNodetest_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Timer1.Enabled = False
         NaesteNode = -1
+        ' A note still in the queue would make IndlaegKommando drop PLSTRT 0 during the concert.
+        Do While PubKommando <> "" And PubOnline
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
         If KoncertStartetHer And PubOnline And PubOnlineSubStatus = bmOnlineSubstatus.KlokkeKoncert Then
             frmControl.IndlaegKommando("PLSTRT", False, "0")
         End If

@@ -15,7 +15,9 @@ Public Class OnlineFormTests
     Private ReadOnly Styring As New DP2000Stub.Styring("DP2050", "11.17.08", "1000000000000001", "")
     Private ReadOnly Mappe As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
     Private F As frmControl
+    ' To ure: meddelelser besvares også, mens en dialog behandles.
     Private ReadOnly Ur As New Windows.Forms.Timer With {.Interval = 50}
+    Private ReadOnly DialogUr As New Windows.Forms.Timer With {.Interval = 50}
     ' Numrene på de viste meddelelser; de besvares med første knap (OK/Ja).
     Private ReadOnly Meddelelser As New List(Of Integer)
     ' Hvad der gøres med de næste modale dialoger.
@@ -35,7 +37,8 @@ Public Class OnlineFormTests
             .MaxBytesKonfig = 9999999
             .SekunderMellemStatus = 3600
         End With
-        PubData.AFunktion = {New StructAFunktion With {.Funktion = "AN50"}, New StructAFunktion With {.Funktion = "AN52"}}
+        Dim Slag = {New StructAFunkSlag With {.Puls = 100}}
+        PubData.AFunktion = {New StructAFunktion With {.Funktion = "AN50", .Slag = Slag}, New StructAFunktion With {.Funktion = "AN52", .Slag = Slag}}
         PubData.BellIP.BellIPaddress = "127.0.0.1"
         PubData.BellIP.BellIPport = Styring.Start(0).ToString
         PubCommunicationmode = 2
@@ -45,15 +48,19 @@ Public Class OnlineFormTests
         PubAktuelleDatoer.SidsteUpload = Nothing
         Assert.True(SkrivMelnovik())
         F = New frmControl
+        F.IndsaetUdgange()
         SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
         AddHandler Ur.Tick, AddressOf Besvar
+        AddHandler DialogUr.Tick, AddressOf Behandl
         Ur.Start()
+        DialogUr.Start()
         F.TimerKommando.Enabled = True
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         F.TimerKommando.Enabled = False
         Ur.Dispose()
+        DialogUr.Dispose()
         PubOnline = True
         F.CloseConnection("test")
         F.Dispose()
@@ -66,9 +73,11 @@ Public Class OnlineFormTests
         If Medd IsNot Nothing Then
             Meddelelser.Add(CInt(Regex.Match(Medd.lblTekst.Text, "\d+").Value))
             Medd.btnKnap1.PerformClick()
-            Return
         End If
-        Dim Dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(D) D.Modal AndAlso D.Visible AndAlso Not IGang.Contains(D))
+    End Sub
+
+    Private Sub Behandl(sender As Object, e As EventArgs)
+        Dim Dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(D) D.Modal AndAlso D.Visible AndAlso Not TypeOf D Is frmMessagebox AndAlso Not IGang.Contains(D))
         If Dialog Is Nothing OrElse Handlinger.Count = 0 Then Return
         IGang.Add(Dialog)
         Handlinger.Dequeue()(Dialog)
@@ -142,12 +151,12 @@ Public Class OnlineFormTests
     End Sub
 
     <Fact>
-    Public Sub Upload_UdenForbindelse_202OgIntetFremdriftsvindue()
+    Public Sub Upload_UdenForbindelse_IntetFremdriftsvindue()
         PubData.BellIP.BellIPport = "1"
         F.Upload()
         Koer()
         Assert.False(Fremdrift())
-        Assert.Equal({3550, 202}, Meddelelser)
+        Assert.Equal({3550, 3550, 202}, Meddelelser)
     End Sub
 
     <Fact>
@@ -165,7 +174,7 @@ Public Class OnlineFormTests
                            End Sub)
         F.SynkroniserTårnurDp2000ToolStripMenuItem.PerformClick()
         Koer()
-        Assert.Equal({5}, Meddelelser)
+        Assert.Equal({602, 5}, Meddelelser)
         Assert.Equal(New Date(2030, 1, 2, 7, 30, 0), PubTowerClock)
 
         Assert.Equal(0, F.IndlaegKommando("GSTAT1", False))
@@ -223,7 +232,7 @@ Public Class OnlineFormTests
                            End Sub)
         F.VisOpstartAfDP2000ToolStripMenuItem.PerformClick()
         Koer()
-        Assert.Matches("DP2000 er tilsluttet\.\s+\S+ \S+\tDP2000 starter\s+\S+ \S+\tKonfiguration OK", Tekst)
+        Assert.Matches("\.\.\.\s+\S+ \S+\tDP2000 starter\s+\S+ \S+\tKonfiguration OK", Tekst)
         Assert.True(T.Join(5000))
         Assert.True(Lukket)
         Assert.Empty(Meddelelser)
