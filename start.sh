@@ -6,6 +6,9 @@ cd "$(dirname "$0")"
 top=$(pwd)
 dotnet build 001_Melnovik/src/Melnovik.vbproj -nologo -v q -clp:ErrorsOnly
 dotnet build stubs/DP2000/DP2000Stub.vbproj -nologo -v q -clp:ErrorsOnly
+dotnet build stubs/UpdateServer/UpdateServer.vbproj -nologo -v q -clp:ErrorsOnly
+# The printer stand-in: CUPS with the default printer "PDF" (cups-pdf); a print lands in ~/PDF/.
+stubs/printer/start-printer.sh || echo "start.sh: no printer stand-in" >&2
 # Stand-in for the Windows call SetThreadExecutionState, loaded by Mono beside the exe.
 gcc -shared -fPIC -o 001_Melnovik/src/bin/Debug/net48/libkernel32.so stubs/kernel32/kernel32.c
 if [ -z "$DISPLAY" ]; then
@@ -23,5 +26,10 @@ done
 # The controller stand-in on 127.0.0.1:8234 (the model configuration's address), unless one runs.
 (echo > /dev/tcp/127.0.0.1/8234) 2>/dev/null ||
   { mono "$top/stubs/DP2000/bin/Debug/net48/DP2000Stub.exe" 8234 > dp2000stub.log 2>&1 & }
+# The update-server stand-in on 127.0.0.1:8235, unless one runs; the program's WebClient reaches
+# it as its HTTP proxy, so the maker's address in the code stays and no request leaves the machine.
+(echo > /dev/tcp/127.0.0.1/8235) 2>/dev/null ||
+  { mono "$top/stubs/UpdateServer/bin/Debug/net48/UpdateServer.exe" 8235 "$top/stubs/UpdateServer/www" > updateserver.log 2>&1 & }
+export http_proxy=http://127.0.0.1:8235/
 export MONO_IOMAP=all
 exec mono "$top/001_Melnovik/src/bin/Debug/net48/Melnovik.exe" "$@"
