@@ -299,7 +299,7 @@ Public Class frmKalenderPaaske
 
         ' The removed item is replaced by a new one, and the sorter decides where it lands, so its
         ' index is looked up again below.
-        NyPaaske.Text = Dato2ShortDateString(CType(txtPaaskedato.Text, Date))
+        NyPaaske.Text = Dato2ShortDateString(val_Dato)
         If OpdaterType = "M" Then
             livPaaske.Items.RemoveAt(livPaaske.SelectedIndices(0))
         End If
