@@ -344,49 +344,29 @@ Friend Class ClassMelnovikfil
 #Region "Kalender"
     ' Hver returnerer index på første linje som bruger programmet, -1 hvis ingen.
 
+    Private Shared Function FoersteMedProgram(Of T)(Liste() As T, Programkode As String, Kode As Func(Of T, String)) As Integer
+        If Liste Is Nothing Then Return -1
+        Return Array.FindIndex(Liste, Function(L) Kode(L) = Programkode)
+    End Function
+
     Friend Function BrugesProgramIKalenderFastUge(Programkode As String) As Integer
-        If FasteUgeProgrammer IsNot Nothing Then
-            For I As Integer = FasteUgeProgrammer.GetLowerBound(0) To FasteUgeProgrammer.GetUpperBound(0)
-                If FasteUgeProgrammer(I).Programkode = Programkode Then Return I
-            Next
-        End If
-        Return -1
+        Return FoersteMedProgram(FasteUgeProgrammer, Programkode, Function(P) P.Programkode)
     End Function
 
     Friend Function BrugesProgramIKalenderUge(Programkode As String) As Integer
-        If UgeProgrammer IsNot Nothing Then
-            For I As Integer = UgeProgrammer.GetLowerBound(0) To UgeProgrammer.GetUpperBound(0)
-                If UgeProgrammer(I).Programkode = Programkode Then Return I
-            Next
-        End If
-        Return -1
+        Return FoersteMedProgram(UgeProgrammer, Programkode, Function(P) P.Programkode)
     End Function
 
     Friend Function BrugesProgramIKalenderFastdato(Programkode As String) As Integer
-        If FasteDatoProgrammer IsNot Nothing Then
-            For I As Integer = FasteDatoProgrammer.GetLowerBound(0) To FasteDatoProgrammer.GetUpperBound(0)
-                If FasteDatoProgrammer(I).Programkode = Programkode Then Return I
-            Next
-        End If
-        Return -1
+        Return FoersteMedProgram(FasteDatoProgrammer, Programkode, Function(P) P.Programkode)
     End Function
 
     Friend Function BrugesProgramIKalenderForskydelig(Programkode As String) As Integer
-        If FasteForskydeligeProgrammer IsNot Nothing Then
-            For I As Integer = FasteForskydeligeProgrammer.GetLowerBound(0) To FasteForskydeligeProgrammer.GetUpperBound(0)
-                If FasteForskydeligeProgrammer(I).Programkode = Programkode Then Return I
-            Next
-        End If
-        Return -1
+        Return FoersteMedProgram(FasteForskydeligeProgrammer, Programkode, Function(P) P.Programkode)
     End Function
 
     Friend Function BrugesProgramIKalenderKonkret(Programkode As String) As Integer
-        If KonkretDatoprogram IsNot Nothing Then
-            For I As Integer = KonkretDatoprogram.GetLowerBound(0) To KonkretDatoprogram.GetUpperBound(0)
-                If KonkretDatoprogram(I).Programkode = Programkode Then Return I
-            Next
-        End If
-        Return -1
+        Return FoersteMedProgram(KonkretDatoprogram, Programkode, Function(P) P.Programkode)
     End Function
 
 #End Region
