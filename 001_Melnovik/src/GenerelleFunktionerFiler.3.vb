@@ -534,6 +534,7 @@ Partial Module GenerelleFunktionerFiler
                                 .Klokkespil(FunkIndex).ImportFra=Str2ValidStr(CurrentField(8))
                                 .Klokkespil(FunkIndex).MidiTekst=Str2ValidStr(CurrentField(9))
                                 .Klokkespil(FunkIndex).MidiCopyright=Str2ValidStr(CurrentField(10))
+                                If .Klokkespil(FunkIndex).KlokkespilFunktion Is Nothing Then ReDim .Klokkespil(FunkIndex).KlokkespilFunktion(-1)
 
                             Case UCase("N")  'conDatatypeTune  'conIndlæsMelodi
                                 FunktionsNavnOK = False

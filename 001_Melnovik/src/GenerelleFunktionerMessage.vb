@@ -160,6 +160,10 @@ Module GenerelleFunktionerMessage
         frmMessagebox.btnKnap2.Left = CInt(frmMessagebox.btnKnap1.Right + Fix(frmMessagebox.btnKnap1.Width / 5))
         frmMessagebox.btnKnap3.Left = CInt(frmMessagebox.btnKnap2.Right + Fix(frmMessagebox.btnKnap1.Width / 5))
         frmMessagebox.btnKnap4.Left = CInt(frmMessagebox.btnKnap3.Right + Fix(frmMessagebox.btnKnap1.Width / 5))
+        ' Mono does not move hidden anchored buttons when the reused form changes height.
+        frmMessagebox.btnKnap2.Top = frmMessagebox.btnKnap1.Top
+        frmMessagebox.btnKnap3.Top = frmMessagebox.btnKnap1.Top
+        frmMessagebox.btnKnap4.Top = frmMessagebox.btnKnap1.Top
         ' Button4 is never made the default.
         Select Case DefaultKnap
             Case MessageBoxDefaultButton.Button1

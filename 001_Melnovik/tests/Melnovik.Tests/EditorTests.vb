@@ -307,4 +307,22 @@ Public Class EditorTests
         Assert.Null(PubData.Remote)
     End Sub
 
+    ' frmKlokkespilRaekkefoelge: the moved row's order survives a new start, also for a
+    ' carillon without notes (read back as an empty note list).
+    <Fact>
+    Public Sub KlokkespilRaekkefoelge_FlytNedBytterOrdenen_SpilUdenNoderLaesesIgen()
+        PubData.Klokkespil = {New StructKlokkespil With {.Programkode = "C001", .Programnavn = "Et", .Sortnr = 1, .KlokkespilFunktion = {}},
+                              New StructKlokkespil With {.Programkode = "C002", .Programnavn = "To", .Sortnr = 2, .KlokkespilFunktion = {}}}
+        GemOgGenstart()
+        Dim F = Aaben(Of frmKlokkespilRaekkefoelge)()
+        Assert.Equal({"C001", "C002"}, F.livProgrammer.Items.Cast(Of ListViewItem).Select(Function(I) I.Text).ToArray())
+        F.livProgrammer.Items(0).Selected = True
+        F.btnFlytNed.PerformClick()
+        F.OK_Button.PerformClick()
+
+        GemOgGenstart()
+        Assert.Equal({2, 1}, PubData.Klokkespil.Select(Function(K) K.Sortnr).ToArray())
+        Assert.Equal({0, 0}, PubData.Klokkespil.Select(Function(K) K.KlokkespilFunktion.GetLength(0)).ToArray())
+    End Sub
+
 End Class
