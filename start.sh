@@ -31,5 +31,4 @@ done
 (echo > /dev/tcp/127.0.0.1/8235) 2>/dev/null ||
   { mono "$top/stubs/UpdateServer/bin/Debug/net48/UpdateServer.exe" 8235 "$top/stubs/UpdateServer/www" > updateserver.log 2>&1 & }
 export http_proxy=http://127.0.0.1:8235/
-export MONO_IOMAP=all
 exec mono "$top/001_Melnovik/src/bin/Debug/net48/Melnovik.exe" "$@"

@@ -5,7 +5,7 @@ cd "$(dirname "$0")"
 dotnet build Melnovik.sln -nologo -v q -clp:ErrorsOnly
 runner="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
 set +e
-MONO_IOMAP=all timeout 1800 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" \
+timeout 1800 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" \
   001_Melnovik/tests/Melnovik.Tests/bin/Debug/net48/Melnovik.Tests.dll \
   002_PelnoVan/tests/PelnoVan.Tests/bin/Debug/net48/PelnoVan.Tests.dll -noshadow 2>&1 | tee /tmp/xunit.out
 rc=${PIPESTATUS[0]}

@@ -65,6 +65,7 @@ Public Class FrmKalenderFastUge
     End Sub
 
     Private Sub FrmKalenderFastUge_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Cancel_Button.DialogResult = DialogResult.None ' Cancel_Button_Click sets it itself; Mono closes at once.
         ' With format 1 dates are entered month first, which matches the defaults in BtnAdd_Click.
         If PubData.DatoTidFormat = 1 Then
             lblFra1.Text = My.Resources.kalgMaanedDag

@@ -251,6 +251,7 @@ Public Class FrmKalenderKonkret
     End Sub
 
     Private Sub FrmKalenderKonkret_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Cancel_Button.DialogResult = DialogResult.None ' Cancel_Button_Click sets it itself; Mono closes at once.
         Dim i As Integer
         Dim pgmindex As Integer
 

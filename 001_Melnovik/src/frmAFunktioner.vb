@@ -164,6 +164,7 @@ Public Class frmAFunktioner
 
     Private Sub frmFunktion_Load(ByVal sender As System.Object,
                                  ByVal e As System.EventArgs) Handles MyBase.Load
+        Cancel_Button.DialogResult = DialogResult.None ' Cancel_Button_Click sets it itself; Mono closes at once.
         Dim i As Integer
         Dim Ind As Integer   ' Funktionsindex
         Dim j As Integer     ' Slagindex

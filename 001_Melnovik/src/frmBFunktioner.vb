@@ -93,6 +93,7 @@ Public Class frmBFunktioner
     End Sub
 
     Private Sub frmFunktion_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Cancel_Button.DialogResult = DialogResult.None ' Cancel_Button_Click sets it itself; Mono closes at once.
         Dim i As Integer
         Dim item As ListViewItem
 

@@ -132,6 +132,7 @@ Public Class frmFlereDP2000
     End Sub
 
     Private Sub frmFlereDP2000_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Cancel_Button.DialogResult = DialogResult.None ' Cancel_Button_Click sets it itself; Mono closes at once.
 
         'Vi henter information om vores default konfigurationsfil.
         CurrentKonfig = My.Computer.FileSystem.GetName(PubIni.Datafilsti)

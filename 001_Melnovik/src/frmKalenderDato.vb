@@ -56,6 +56,7 @@ Public Class frmKalenderDato
     End Sub
 
     Private Sub FrmKalenderDato_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Cancel_Button.DialogResult = DialogResult.None ' Cancel_Button_Click sets it itself; Mono closes at once.
         btnDelete.Text = My.Resources.btnDelete
         If PubData.DatoTidFormat = 1 Then
             lblDagMaaned.Text = My.Resources.kalgMaanedDag

@@ -54,6 +54,7 @@ Public Class frmKalenderForskydelig
     End Sub
 
     Private Sub frmKalenderForskydelig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Cancel_Button.DialogResult = DialogResult.None ' Cancel_Button_Click sets it itself; Mono closes at once.
         Dim I As Integer
         Dim Idx As Integer
         '-----------------Cbo fyldes komboer-----------------------

@@ -155,6 +155,7 @@ Public Class frmKalenderForskydeligDage
 
 	Private Sub frmKalenderForskydeligDatoer_Load(ByVal sender As Object, ByVal e As System.EventArgs) _
 	 Handles MyBase.Load
+		Cancel_Button.DialogResult = DialogResult.None ' Cancel_Button_Click sets it itself; Mono closes at once.
 		Dim Cursor As Integer
 		Dim Linie As ListViewItem
 		Debug.Print(String.Format("Line {0}  frmKalender forskydeligedage Load", (New StackTrace(New StackFrame(True))).GetFrame(0).GetFileLineNumber))

@@ -126,6 +126,7 @@ Public Class frmKalenderPaaske
     End Sub
 
     Private Sub frmKalenderPaaske_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        Cancel_Button.DialogResult = DialogResult.None ' Cancel_Button_Click sets it itself; Mono closes at once.
 
 
         ' Clear removes the columns as well as the items, so the column is added again below.

@@ -98,6 +98,7 @@ Public Class frmKlokkespil
     End Sub
 
     Private Sub frmKlokkespil_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Cancel_Button.DialogResult = DialogResult.None ' Cancel_Button_Click sets it itself; Mono closes at once.
 
         TempProgram = GenerelleData.PubData.Klokkespil
         cboLugeAabning.Items.Clear()

@@ -84,6 +84,7 @@ Public Class frmNodeFunktioner
     End Sub
 
     Private Sub frmNodeFunktioner_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Cancel_Button.DialogResult = DialogResult.None ' Cancel_Button_Click sets it itself; Mono closes at once.
         Dim i As Integer
         Dim Ind As Integer
 

@@ -54,6 +54,7 @@ Public Class frmRingeprogram
     End Sub
 
     Private Sub frmRingeprogram_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Cancel_Button.DialogResult = DialogResult.None ' Cancel_Button_Click sets it itself; Mono closes at once.
         ' A copy of the array: the programs' function arrays are replaced, never changed in place,
         ' so Cancel leaves PubData as it was.
         If PubData.Ringeprogram Is Nothing Then TempProgram = {} Else TempProgram = CType(PubData.Ringeprogram.Clone, StructProgram())

@@ -72,6 +72,7 @@ Public Class frmUdgange
 #Region "Load"
 
     Private Sub frmUdgange_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        Cancel_Button.DialogResult = DialogResult.None ' Cancel_Button_Click sets it itself; Mono closes at once.
         Dim indeks As Integer
 
         'Mulige udgangstyper fremfinde

@@ -325,4 +325,41 @@ Public Class EditorTests
         Assert.Equal({0, 0}, PubData.Klokkespil.Select(Function(K) K.KlokkespilFunktion.GetLength(0)).ToArray())
     End Sub
 
+    ' frmFlereDP2000, shown modal as the File menu does: OK creates, renames and deletes the
+    ' folders beside the data folder; Annuller during an edit leaves the dialog open.
+    <Fact>
+    Public Sub FlereDP2000_OpretterOmdoeberOgSletterMapper_AnnullerIRedigeringLukkerIkke()
+        PubIni.Datafilsti = Directory.CreateDirectory(Path.Combine(Mappe, "Standard")).FullName
+        Directory.CreateDirectory(Path.Combine(Mappe, "Kapel"))
+        Directory.CreateDirectory(Path.Combine(Mappe, "Gammel"))
+        Dim StodAaben As Boolean
+        Handlinger.Enqueue(Sub(D)
+                               Dim F = CType(D, frmFlereDP2000)
+                               Dim Vaelg = Sub(Navn As String) F.livKonfig.Items.Cast(Of ListViewItem).First(Function(I) I.Text = Navn).Selected = True
+                               F.btnAdd.PerformClick()
+                               F.Cancel_Button.PerformClick()
+                               ' Resten efter en tur gennem beskedløkken, som ville lukke dialogen.
+                               F.BeginInvoke(Sub()
+                                                 StodAaben = F.Visible
+                                                 For Each Navn In {"Kirke2", "Standard"}
+                                                     F.btnAdd.PerformClick()
+                                                     F.txtNavn.Text = Navn
+                                                     F.OK_Button.PerformClick()
+                                                 Next
+                                                 F.Cancel_Button.PerformClick()
+                                                 Vaelg("Kapel")
+                                                 F.btnModify.PerformClick()
+                                                 F.txtNavn.Text = "Kapellet"
+                                                 F.OK_Button.PerformClick()
+                                                 Vaelg("Gammel")
+                                                 F.btnDelete.PerformClick()
+                                                 F.OK_Button.PerformClick()
+                                             End Sub)
+                           End Sub)
+        Assert.Equal(DialogResult.OK, New frmFlereDP2000().ShowDialog())
+        Assert.True(StodAaben)
+        Assert.Equal({3147, 3140, 3143}, Meddelelser)
+        Assert.Equal({"Kapellet", "Kirke2", "Standard"}, Directory.GetDirectories(Mappe).Select(Function(M) Path.GetFileName(M)).OrderBy(Function(M) M).ToArray())
+    End Sub
+
 End Class
