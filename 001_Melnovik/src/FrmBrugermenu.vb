@@ -216,9 +216,9 @@ Public Class FrmBrugermenu
         Resultat = frmVisLog.ShowDialog
     End Sub
 
-    ''' <summary>Cancel lader teksten stå; ellers dannes den igen.</summary>
+    ''' <summary>Teksten dannes igen, også efter Annuller: FrmKalenderKonkret gemmer selv og lukker uden OK.</summary>
     Private Sub VisDialog(Dialog As Form)
-        If Dialog.ShowDialog() = DialogResult.Cancel Then Exit Sub
+        Dialog.ShowDialog()
         Dan_Konfigurationstekst()
     End Sub
 
