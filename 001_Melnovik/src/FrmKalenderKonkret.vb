@@ -215,7 +215,7 @@ Public Class FrmKalenderKonkret
                         objItem.Font = New Font(objItem.Font, FontStyle.Bold)
                         objItem.BackColor = Color.Yellow
                     Catch ex As Exception
-                        Skrivlog(4202, "E", My.Resources.medd4202 & pgmnr, "", "", "", "")
+                        SkriviCallog(4202, "E", My.Resources.medd4202 & pgmnr, "", "", "", "")
                         Exit Sub
                     End Try
                 End If

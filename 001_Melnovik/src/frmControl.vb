@@ -111,6 +111,7 @@ Partial Public Class frmControl
         PubAktuelDP2000Filnavn = My.Computer.FileSystem.CombinePath(PubIni.Datafilsti, "DP2000.dat")
         PubAktuelDP2000RFilnavn = My.Computer.FileSystem.CombinePath(PubIni.Datafilsti, "DP2000R.dat")
         PubiCalLogFilnavn = My.Computer.FileSystem.CombinePath(PubIni.Datafilsti, "iCallog.txt")
+        PubiCalUsed = My.Computer.FileSystem.FileExists(My.Computer.FileSystem.CombinePath(PubIni.Datafilsti, "iCal.txt"))
 
         If Not FindSenesteMelnovikdat() OrElse Not IndlaesMelnovikDat() Then
             PubForcerLukning = True
@@ -129,8 +130,6 @@ Partial Public Class frmControl
             Punkt.Checked = True
         Next
         IndsaetTekster()
-        IndsaetUdgange()
-        IndsaetProgrammer()
         SaetOnlineStyrke(10)
         SletStatus(False)
         SaetStatusPaaSkaerm()
@@ -147,7 +146,7 @@ Partial Public Class frmControl
         If PubData.HW.StartComm = 1 Then StartCOMVER("START")
     End Sub
 
-    ''' <summary>Vinduets tekster, som afhænger af konfigurationen.</summary>
+    ''' <summary>Vinduets tekster og lister, som afhænger af konfigurationen.</summary>
     Public Sub IndsaetTekster()
         Text = My.Resources.controlTitelKontrolpanel & " - " & PubData.Bruger.Shortname
         lblDemo.Visible = PubData.HW.Simulation <> 0
@@ -162,6 +161,8 @@ Partial Public Class frmControl
         gbUdgangStatus.Text = My.Resources.controlGbUdgangStatus
         lblIgang.Text = My.Resources.controlLblIgang
         lblNaeste.Text = My.Resources.controlLblNaeste
+        IndsaetUdgange()
+        IndsaetProgrammer()
     End Sub
 
     ''' <summary>Udgangene, der vises, og hvis type er valgt i menuen Vis.</summary>

@@ -327,15 +327,15 @@ Public Class frmKalenderForskydelig
         End If
     End Sub
 
-    Private Sub Pickdate_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Pickdate_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDatoFra.Leave
         txtDatoFra.Text = FormatInputDato(txtDatoFra.Text)
     End Sub
 
-    Private Sub PickDateTil_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PickDateTil_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDatoTil.Leave
         txtDatoTil.Text = FormatInputDato(txtDatoTil.Text)
     End Sub
 
-    Private Sub PickTime_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PickTime_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTid.Leave
         txtTid.Text = FormatInputHms(txtTid.Text)
     End Sub
 

@@ -67,6 +67,7 @@ Public Class frmLogon
                 If frmPassword.ShowDialog = DialogResult.OK Then
                     LoggetIND = True
                     Funktion = My.Resources.logonBruger
+                    If SkrivMelnovik() = False Then SkrivFejl(3000, "E", My.Resources.medd3000, "", "", "")
                 End If
             Else
                 'Kode for dato ?

@@ -87,7 +87,8 @@ Public Class LogonTests
         Assert.Equal(bmLogonNiveau.SuperBruger, PubLogonNiveau)
         Assert.Equal(KrypterPW("bruger7", "K"), PubData.PW.Bruger)
 
-        ' Det nye password er nu brugerens.
+        ' Det nye password er nu brugerens, også når konfigurationen er læst igen fra filen.
+        Assert.True(IndlaesMelnovikDat(""))
         Assert.Equal(DialogResult.OK, LogPaa("bruger7").DialogResult)
         Assert.Empty(Meddelelser)
     End Sub

@@ -38,19 +38,26 @@ Public Class StartTests
         If Dialog IsNot Nothing Then CType(Dialog.Controls.Find(Knap, True)(0), Button).PerformClick()
     End Sub
 
+    Private ReadOnly Model As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Model", "Melnovik_Standard.dat")
+
     Private Sub SkrivIni()
         Directory.CreateDirectory(Path.Combine(Mappe, "Data", "Kirke"))
         File.WriteAllText(PubIni.IniFilnavn, "Creator,test" & vbCrLf & "Datadir," & Path.Combine(Mappe, "Data") & vbCrLf)
     End Sub
 
-    <Fact>
-    Public Sub Start_ViserModellensProgrammerOgUdgange_UdenLogon()
+    ' Starter hovedvinduet med modellens konfiguration som den eneste i datamappen.
+    Private Function Start() As frmControl
         SkrivIni()
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Model", "Melnovik_Standard.dat"),
-                  Path.Combine(Mappe, "Data", "Kirke", "Melnovik20240101120000000.dat"))
+        File.Copy(Model, Path.Combine(Mappe, "Data", "Kirke", "Melnovik20240101120000000.dat"))
         Dim F As New frmControl
         F.Show()
         Application.DoEvents()
+        Return F
+    End Function
+
+    <Fact>
+    Public Sub Start_ViserModellensProgrammerOgUdgange_UdenLogon()
+        Dim F = Start()
         Try
             Assert.Equal(Path.Combine(Mappe, "Data", "Kirke"), PubIni.Datafilsti)
             Assert.Equal(Path.Combine(Mappe, "Data", "Kirke", "Melnovik.log"), PubAktuelLogFilnavn)
@@ -60,6 +67,42 @@ Public Class StartTests
             Assert.Equal(bmLogonNiveau.IngenLogon, PubLogonNiveau)
             Assert.False(F.KonfigurationToolStripMenuItem.Visible)
         Finally
+            PubForcerLukning = True
+            F.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Konfiguration_NytProgramOgUdgangsnavn_VisesNaarMenuenLukker()
+        Dim F = Start()
+        Try
+            ' Som gemt i forhandlermenuen: P002 er blevet til P010, og udgang 1 har fået nyt navn.
+            PubAktuelMelnovikFilnavn = Path.Combine(Mappe, "Data", "Kirke", "Melnovik20240101130000000.dat")
+            File.WriteAllText(PubAktuelMelnovikFilnavn, File.ReadAllText(Model).Replace("""P002""", """P010""").Replace("HWExits,1,""Stor klokke""", "HWExits,1,""Tenor klokke"""))
+            Knap = "OK_Button"
+            F.KonfigurationToolStripMenuItem.PerformClick()
+            Assert.Equal({"P001", "P010"}, F.livProgrammer.Items.Cast(Of ListViewItem).Select(Function(I) I.Text).ToArray())
+            Assert.Equal("01 Tenor klokke", F.livUdgangStatus.Items(0).Text)
+        Finally
+            PubForcerLukning = True
+            F.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Start_MedICalFil_KonkreteDatoerHenterDatoerne_UkendtProgramIICalloggen()
+        SkrivIni()
+        File.WriteAllText(Path.Combine(Mappe, "Data", "Kirke", "iCal.txt"), "20301224T160000 P001" & vbCrLf & "20301231T230000 P002" & vbCrLf & "20301225T100000 P099" & vbCrLf)
+        Dim F = Start()
+        Dim K As New FrmKalenderKonkret
+        Try
+            K.Show()
+            Application.DoEvents()
+            Assert.Equal({"P002", "P001"}, K.livProgrammer.Items.Cast(Of ListViewItem).Select(Function(I) I.SubItems(2).Text).ToArray())
+            Assert.Contains("4202", File.ReadAllText(Path.Combine(Mappe, "Data", "Kirke", "iCallog.txt")))
+        Finally
+            K.Close()
+            PubiCalUsed = False
             PubForcerLukning = True
             F.Close()
         End Try
