@@ -11,10 +11,12 @@ Module GenerelleFunktionerMessage
         Dim rKnapAntal As Integer
         Dim iBredde As Integer
 
-        ' If the form reports itself open, it is disposed first; the next reference to
+        ' If the form reports itself open, it is closed and let go of first; the next reference to
         ' frmMessagebox then yields a new default instance, so earlier settings do not carry over.
+        ' It is not disposed: the open box's ShowDialog then returns Cancel once this one is answered.
         If frmMessagebox.Aaben = True Then
-            frmMessagebox.Dispose()
+            frmMessagebox.Close()
+            My.Forms.m_frmMessagebox = Nothing
         End If
 
         frmMessagebox.lblTekst.Text = Mid$(Tekst, 1, 1022)

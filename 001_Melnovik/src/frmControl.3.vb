@@ -237,9 +237,8 @@ Partial Public Class frmControl
                             Case "COMSTP"
                                 'Frameke
                                 Debug.Print($"Line {New StackTrace(New StackFrame(True)).GetFrame(0).GetFileLineNumber()}  BackgroundWorker1_RunWorkerCompleted svar fra DP2000 på COMSTP ")
-                                ' The COMSTP reply only updates the port display; CloseConnection
-                                ' is not called here.
                                 VisPortLukket()
+                                CloseConnection("COMSTP")
                                 'Frameslut
                             Case "COMVER"
                                 If splitStrings(1) = "0000" Then

@@ -462,17 +462,14 @@ Partial Public Class frmControl
         If PubCommunicationmode = 1 Then
             ' Skal sende COMSTP før timeren slukkes
             IndlaegKommando("COMSTP", True)      ' Sender kommandoen COMSTP fra bufferen og stopper comport timer
-            CloseConnection(CStr(CommunicationVaerdier.Selve))
         End If
         If PubCommunicationmode = 2 Then
             ' Skal sende COMSTP før timeren slukkes
             IndlaegKommando("COMSTP", True)      ' Sender kommandoen COMSTP fra bufferen og stopper comport timer
-            CloseConnection(CStr(CommunicationVaerdier.Selve))
         End If
         If PubCommunicationmode = 3 Then
             ' Skal sende COMSTP før timeren slukkes
             IndlaegKommando("COMSTP", True)      ' Sender kommandoen COMSTP fra bufferen og stopper comport timer
-            CloseConnection(CStr(CommunicationVaerdier.Selve))
         End If
 
         GenerelleFunktionerFiler.Skrivlog(521, "I", My.Resources.medd0521)
@@ -481,8 +478,8 @@ Partial Public Class frmControl
     ''' <summary>
     ''' Closes the link for the current mode, trying up to 5 times (t = 0 to 4) with 2000 ms between
     ''' tries, so a link that never closes holds this thread for about 4 × 2 s = 8 s before error
-    ''' 101 appears. Returns True only when already offline on entry. Otherwise it returns False,
-    ''' both after a close and after all tries fail. Lukkested is used only in the debug trace.
+    ''' 101 appears. It returns False, both after a close and after all tries fail. Lukkested is
+    ''' used only in the debug trace.
     ''' </summary>
     Public Function CloseConnection(Lukkested As String) As Boolean
         Dim t As Integer
@@ -491,7 +488,6 @@ Partial Public Class frmControl
 
         Debug.Print($"Line {New StackTrace(New StackFrame(True)).GetFrame(0).GetFileLineNumber} GenFuncFiler CloseConnection Lukkested = {Lukkested}")
 
-        If Not GenerelleData.PubOnline Then Return True
         For t = 0 To maxt
             If t <> 0 Then
                 Thread.Sleep(2000)

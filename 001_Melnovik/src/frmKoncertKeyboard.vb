@@ -48,10 +48,10 @@ Public Class frmKoncertKeyboard
 
 #Region "Buttons"
     Private Sub btnLuk_Click(sender As Object, e As EventArgs) Handles btnLuk.Click
-        StopSpil()
         If btnLuk.Text = My.Resources.genLuk Then               'Vi er i normal tilstand og knappen skal lukke
             Me.Close()
         Else                                                    'Vi kører og knappen skal være Stop
+            StopSpil()
         End If
     End Sub
 

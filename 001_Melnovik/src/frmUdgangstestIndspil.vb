@@ -230,11 +230,10 @@ Public Class frmUdgangstestIndspil
 
    Private Sub btnLuk_Click(sender As Object, e As EventArgs) Handles btnLuk.Click
 
-      StopSpil()
       If btnLuk.Text = My.Resources.genLuk Then 'OK
          Me.Close()             'Luk formen igen
       Else
-
+         StopSpil()
       End If
 
    End Sub

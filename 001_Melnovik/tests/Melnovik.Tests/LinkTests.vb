@@ -159,6 +159,24 @@ Public Class LinkTests
     End Sub
 
     <Fact>
+    Public Sub Stop_LukkerForbindelsen_StartNaarDenNyePort()
+        Forbind()
+        F.StopToolStripMenuItem.PerformClick()
+        Koer()
+        Assert.False(PubOnline)
+        Assert.False(If(PubTcpClient.Client?.Connected, False))
+
+        Dim Anden As New DP2000Stub.Styring("DP2020", "11.17.08", "1000000000000001", "")
+        PubData.BellIP.BellIPport = Anden.Start(0).ToString
+        Try
+            Forbind()
+            Assert.Equal("DP2020", PubAktuelDP2000.HWid)
+        Finally
+            Anden.Stop()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Send_OgHentKonfiguration()
         ForbindOgSend()
         Genforbind()
