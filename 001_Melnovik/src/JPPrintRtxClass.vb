@@ -61,6 +61,10 @@ Module JPPrintRtxClass
             Dim AktuelFont As Font
 
             Sidenr += 1                             ' tæller sidenummer op.
+            ' Mono lays text out at the screen's resolution in the preview and the print alike, so there lines are measured with
+            ' GetHeight(); its print Graphics draws text in points, not hundredths of an inch, and keeps its transform between pages.
+            Dim Mono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
+            If Mono AndAlso Not JPDocument.PrintController.IsPreview Then e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
 
             YPos = e.MarginBounds.Top          ' Først set YPos temp til y
             If ShowHeader Then
@@ -110,7 +114,7 @@ Module JPPrintRtxClass
 
 
             ' Calculate the number of lines per page.
-            LinesPerPage = (MaxY - YPos) / LineFont.GetHeight(e.Graphics)
+            LinesPerPage = (MaxY - YPos) / If(Mono, LineFont.GetHeight(), LineFont.GetHeight(e.Graphics))
 
             ' Print each line of the file.
             AktuelFont = New Font(LineFont, FontStyle.Regular)
@@ -126,7 +130,7 @@ Module JPPrintRtxClass
                 Next
 
                 StrengFormat.SetTabStops(0, Tabstops) ' Sæt tabulatorerne
-                PrintYPos = YPos + (PrintLincount * AktuelFont.GetHeight(e.Graphics))
+                PrintYPos = YPos + (PrintLincount * If(Mono, AktuelFont.GetHeight(), AktuelFont.GetHeight(e.Graphics)))
                 e.Graphics.DrawString(PrintLine, AktuelFont, Brushes.Black, TextLeft, PrintYPos, StrengFormat)
                 PrintLincount += 1
                 AktuelPrintlinienr += 1
