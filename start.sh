@@ -11,6 +11,8 @@ dotnet build stubs/UpdateServer/UpdateServer.vbproj -nologo -v q -clp:ErrorsOnly
 stubs/printer/start-printer.sh || echo "start.sh: no printer stand-in" >&2
 # Stand-in for the Windows call SetThreadExecutionState, loaded by Mono beside the exe.
 gcc -shared -fPIC -o 001_Melnovik/src/bin/Debug/net48/libkernel32.so stubs/kernel32/kernel32.c
+# Stand-in for a MIDI input device, loaded by Mono in winmm's place beside NAudio.Midi.dll.
+gcc -shared -fPIC -pthread -o 001_Melnovik/src/bin/Debug/net48/libwinmm.so stubs/winmm/winmm.c
 if [ -z "$DISPLAY" ]; then
   export DISPLAY=:99
   xdpyinfo >/dev/null 2>&1 || { Xvfb :99 -screen 0 1280x1024x24 -ac >/dev/null 2>&1 & sleep 1; }
@@ -23,6 +25,9 @@ cd 001_Melnovik/run
 for d in 'C:\Brimeno\Melnovik' 'Brimeno\Melnovik\Cfg'; do
   mkdir -p "${d//\\//}"; [ -e "$d" ] || ln -s "${d//\\//}" "$d"
 done
+# The MIDI stand-in's named pipe: each 3 bytes written into it are one MIDI message from the device.
+export MELNOVIK_MIDI_IN="$PWD/midi-in"
+[ -p midi-in ] || mkfifo midi-in
 # The controller stand-in on 127.0.0.1:8234 (the model configuration's address), unless one runs.
 (echo > /dev/tcp/127.0.0.1/8234) 2>/dev/null ||
   { mono "$top/stubs/DP2000/bin/Debug/net48/DP2000Stub.exe" 8234 > dp2000stub.log 2>&1 & }
