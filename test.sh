@@ -3,6 +3,9 @@
 set -e
 cd "$(dirname "$0")"
 dotnet build Melnovik.sln -nologo -v q -clp:ErrorsOnly
+# The stand-ins for SetThreadExecutionState and a MIDI input device beside the tests (see start.sh).
+gcc -shared -fPIC -o 001_Melnovik/tests/Melnovik.Tests/bin/Debug/net48/libkernel32.so stubs/kernel32/kernel32.c
+gcc -shared -fPIC -pthread -o 001_Melnovik/tests/Melnovik.Tests/bin/Debug/net48/libwinmm.so stubs/winmm/winmm.c
 runner="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
 set +e
 timeout 1800 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" \

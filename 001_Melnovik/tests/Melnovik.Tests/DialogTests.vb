@@ -259,6 +259,30 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub UdgangstestIndspil_SkriverAabnOgLukFraMIDIenheden()
+        ' MIDI-enhedens stand-in (stubs/winmm) giver hver 3 byte i dette rør som en MIDI-besked.
+        Dim Roer = Path.Combine(Mappe, "midi-in")
+        Process.Start("mkfifo", Roer).WaitForExit()
+        Environment.SetEnvironmentVariable("MELNOVIK_MIDI_IN", Roer)
+        Dim F = Aaben(Of frmUdgangstestIndspil)()
+        F.btnStart.PerformClick()
+        ' Node 36 (udgang 01) til og fra. Åbnet til læsning og skrivning venter røret ikke på en læser.
+        Using Skriv As New FileStream(Roer, FileMode.Open, FileAccess.ReadWrite)
+            Skriv.Write({&H90, 36, 127, &H80, 36, 0}, 0, 6)
+        End Using
+        Dim Log = Directory.GetFiles(Mappe, "Bellexit*.log").Single
+        Dim Frist = Date.Now.AddSeconds(10)
+        Do Until File.ReadAllLines(Log).Length = 3 OrElse Date.Now > Frist
+            Application.DoEvents()
+        Loop
+        F.Close()
+        Dim Linjer = File.ReadAllLines(Log)
+        Assert.Equal(3, Linjer.Length)
+        Assert.StartsWith("0,01,0,", Linjer(1))
+        Assert.StartsWith("1,01,1,", Linjer(2))
+    End Sub
+
+    <Fact>
     Public Sub Brugermenu_AabnerEditorOgGemmerFoerLuk()
         PubData.KonkretDatoprogram = {New StructKonkretDatoProgram With {.Dato = #12/24/2030#, .Tid = #4:00:00 PM#, .Programkode = "P001"}}
         Assert.True(SkrivMelnovik())
