@@ -54,7 +54,6 @@ Public Class LinkTests
         If F IsNot Nothing Then
             F.TimerKommando.Enabled = False
             Ur.Dispose()
-            PubOnline = True
             F.CloseConnection("test")
             F.Dispose()
         End If

@@ -13,6 +13,8 @@ Public Class StartTests
     Private ReadOnly Ur As New Timer With {.Interval = 50}
     ' Den knap, modale dialoger (ikke meddelelser) lukkes med.
     Private Knap As String = "Cancel_Button"
+    ' Hovedvinduet, som Start har åbnet; Dispose lukker det.
+    Private F As frmControl
 
     Public Sub New()
         PubIni = New classInifil With {.IniFilnavn = Path.Combine(Mappe, "Melnovik.ini")}
@@ -24,6 +26,11 @@ Public Class StartTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Ur.Stop()
+        PubiCalUsed = False
+        If F IsNot Nothing Then
+            PubForcerLukning = True
+            F.Close()
+        End If
     End Sub
 
     Private Sub LukDialog(sender As Object, e As EventArgs)
@@ -46,66 +53,49 @@ Public Class StartTests
     End Sub
 
     ' Starter hovedvinduet med modellens konfiguration som den eneste i datamappen.
-    Private Function Start() As frmControl
+    Private Sub Start()
         SkrivIni()
         File.Copy(Model, Path.Combine(Mappe, "Data", "Kirke", "Melnovik20240101120000000.dat"))
-        Dim F As New frmControl
+        F = New frmControl
         F.Show()
         Application.DoEvents()
-        Return F
-    End Function
+    End Sub
 
     <Fact>
     Public Sub Start_ViserModellensProgrammerOgUdgange_UdenLogon()
-        Dim F = Start()
-        Try
-            Assert.Equal(Path.Combine(Mappe, "Data", "Kirke"), PubIni.Datafilsti)
-            Assert.Equal(Path.Combine(Mappe, "Data", "Kirke", "Melnovik.log"), PubAktuelLogFilnavn)
-            Assert.Equal({"P001", "P002"}, F.livProgrammer.Items.Cast(Of ListViewItem).Select(Function(I) I.Text).ToArray())
-            Assert.Equal(7, F.livUdgangStatus.Items.Count)
-            ' Logon blev annulleret: intet logon og kun menuerne for niveau 0.
-            Assert.Equal(bmLogonNiveau.IngenLogon, PubLogonNiveau)
-            Assert.False(F.KonfigurationToolStripMenuItem.Visible)
-        Finally
-            PubForcerLukning = True
-            F.Close()
-        End Try
+        Start()
+        Assert.Equal(Path.Combine(Mappe, "Data", "Kirke"), PubIni.Datafilsti)
+        Assert.Equal(Path.Combine(Mappe, "Data", "Kirke", "Melnovik.log"), PubAktuelLogFilnavn)
+        Assert.Equal({"P001", "P002"}, F.livProgrammer.Items.Cast(Of ListViewItem).Select(Function(I) I.Text).ToArray())
+        Assert.Equal(7, F.livUdgangStatus.Items.Count)
+        ' Logon blev annulleret: intet logon og kun menuerne for niveau 0.
+        Assert.Equal(bmLogonNiveau.IngenLogon, PubLogonNiveau)
+        Assert.False(F.KonfigurationToolStripMenuItem.Visible)
     End Sub
 
     <Fact>
     Public Sub Konfiguration_NytProgramOgUdgangsnavn_VisesNaarMenuenLukker()
-        Dim F = Start()
-        Try
-            ' Som gemt i forhandlermenuen: P002 er blevet til P010, og udgang 1 har fået nyt navn.
-            PubAktuelMelnovikFilnavn = Path.Combine(Mappe, "Data", "Kirke", "Melnovik20240101130000000.dat")
-            File.WriteAllText(PubAktuelMelnovikFilnavn, File.ReadAllText(Model).Replace("""P002""", """P010""").Replace("HWExits,1,""Stor klokke""", "HWExits,1,""Tenor klokke"""))
-            Knap = "OK_Button"
-            F.KonfigurationToolStripMenuItem.PerformClick()
-            Assert.Equal({"P001", "P010"}, F.livProgrammer.Items.Cast(Of ListViewItem).Select(Function(I) I.Text).ToArray())
-            Assert.Equal("01 Tenor klokke", F.livUdgangStatus.Items(0).Text)
-        Finally
-            PubForcerLukning = True
-            F.Close()
-        End Try
+        Start()
+        ' Som gemt i forhandlermenuen: P002 er blevet til P010, og udgang 1 har fået nyt navn.
+        PubAktuelMelnovikFilnavn = Path.Combine(Mappe, "Data", "Kirke", "Melnovik20240101130000000.dat")
+        File.WriteAllText(PubAktuelMelnovikFilnavn, File.ReadAllText(Model).Replace("""P002""", """P010""").Replace("HWExits,1,""Stor klokke""", "HWExits,1,""Tenor klokke"""))
+        Knap = "OK_Button"
+        F.KonfigurationToolStripMenuItem.PerformClick()
+        Assert.Equal({"P001", "P010"}, F.livProgrammer.Items.Cast(Of ListViewItem).Select(Function(I) I.Text).ToArray())
+        Assert.Equal("01 Tenor klokke", F.livUdgangStatus.Items(0).Text)
     End Sub
 
     <Fact>
     Public Sub Start_MedICalFil_KonkreteDatoerHenterDatoerne_UkendtProgramIICalloggen()
         SkrivIni()
         File.WriteAllText(Path.Combine(Mappe, "Data", "Kirke", "iCal.txt"), "20301224T160000 P001" & vbCrLf & "20301231T230000 P002" & vbCrLf & "20301225T100000 P099" & vbCrLf)
-        Dim F = Start()
-        Dim K As New FrmKalenderKonkret
-        Try
+        Start()
+        Using K As New FrmKalenderKonkret
             K.Show()
             Application.DoEvents()
             Assert.Equal({"P002", "P001"}, K.livProgrammer.Items.Cast(Of ListViewItem).Select(Function(I) I.SubItems(2).Text).ToArray())
             Assert.Contains("4202", File.ReadAllText(Path.Combine(Mappe, "Data", "Kirke", "iCallog.txt")))
-        Finally
-            K.Close()
-            PubiCalUsed = False
-            PubForcerLukning = True
-            F.Close()
-        End Try
+        End Using
     End Sub
 
     <Fact>
