@@ -132,15 +132,18 @@ Public Class FrmCommWiFi
     Private Sub PingIP_Click(sender As Object, e As EventArgs) Handles btnPingIP.Click
 
         Dim portIsOpen As Boolean
+        Dim port As Integer
         Dim ip = txtWiFiAddress.Text
         Dim addr As System.Net.IPAddress = Nothing
         If String.IsNullOrWhiteSpace(ip) Or Not System.Net.IPAddress.TryParse(ip, addr) Then
             MessageBox.Show("Please enter a valid IP address.", "Invalid IP", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        ElseIf Not Integer.TryParse(txtWiFiPort.Text, port) Then
+            MessageBox.Show("Please enter a valid port number.", "Invalid port", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
             MessageBox.Show(Text:="Trying to ping IP address: " & txtWiFiAddress.Text + vbNewLine + vbNewLine + "Press OK to start",
                                                 Caption:="Pinging...")
-            ' The IP is checked above but the port text is not, so it must convert with CInt.
-            PingHelper.PerformPing(txtWiFiAddress.Text, CInt(txtWiFiPort.Text), portIsOpen)
+            ' The IP and the port text are both checked above.
+            PingHelper.PerformPing(txtWiFiAddress.Text, port, portIsOpen)
 
             If portIsOpen Then
                 SkrivFejl(3700, "I", My.Resources.medd3700)
@@ -196,18 +199,22 @@ Public Class FrmCommWiFi
 
         Dim client As TcpClient = New TcpClient
         Try
-            ' Only SocketException is caught here. The port text must be numeric, and after any
-            ' other exception the wait cursor is left on.
+            ' SocketException and a non-numeric port text are caught here. After any other
+            ' exception the wait cursor is left on.
             client.Connect(txtWiFiAddress.Text, CInt(txtWiFiPort.Text))
             MsgBox("TCP connection succesfull on IP adr = " & txtWiFiAddress.Text & " Port = " & txtWiFiPort.Text)
             client.Close()
         Catch e1 As SocketException
-            ' This message reports the BellIP values set by the upload button, not the text boxes.
-            MsgBox(My.Resources.controlMenuCommunication1 & " " & PubData.BellIP.BellIPaddress &
-                " Port: " & PubData.BellIP.BellIPport & vbNewLine &
+            ' This message reports the address and port from the text boxes.
+            MsgBox(My.Resources.controlMenuCommunication1 & " " & txtWiFiAddress.Text &
+                " Port: " & txtWiFiPort.Text & vbNewLine &
                  My.Resources.controlMenuCommunication2 & vbNewLine &
                  My.Resources.controlMenuCommunication3 & vbNewLine &
                  My.Resources.controlMenuCommunication4)
+        Catch e2 As InvalidCastException
+            MsgBox("Please enter a valid port number.")
+        Finally
+            client.Close()
         End Try
 
         Me.Cursor = Cursors.Default
