@@ -236,7 +236,9 @@ Public Class FrmCommunication
                 InsertComports()
             Case 2
                 Try
-                    My.Computer.Network.Ping(PubData.BellIP.BellIPaddress)
+                    If Not My.Computer.Network.Ping(PubData.BellIP.BellIPaddress) Then
+                        LinkError()
+                    End If
                 Catch ex
 
                     LinkError()
@@ -262,7 +264,7 @@ Public Class FrmCommunication
         ' wire.
         Dim data As Byte() = enc.GetBytes("{COMVER}¤7EEB")
         Dim bReceivedData As Byte() = New [Byte](255) {}
-        Dim strdisplayData As String = System.Text.Encoding.ASCII.GetString(bReceivedData, 0, bReceivedSize)
+        Dim strdisplayData As String = ""
 
         ' Once Cancel has set PubKeepTrying, every later call returns at once.
         If PubKeepTrying = True Then
@@ -272,7 +274,7 @@ Public Class FrmCommunication
         Select Case PubCommunicationmode
             Case 1
                 InsertComports()
-                PubComport.Write(data, 0, data.Length)
+                If PubComport.IsOpen Then PubComport.Write(data, 0, data.Length)
             Case 2
                 Try
                     My.Computer.Network.Ping(PubData.BellIP.BellIPaddress)
@@ -281,11 +283,14 @@ Public Class FrmCommunication
                         TCP = client.GetStream()
                         TCP.Write(data, 0, data.Length)
                         ' This waits one second for the device to answer before reading. Read then
-                        ' blocks until data arrives or the link closes.
+                        ' runs only when data has arrived.
                         Thread.Sleep(1000)
                         Debug.Print("Line " & New StackTrace(New StackFrame(True)).GetFrame(0).GetFileLineNumber() & "  FrmCommunication ping *********  SLEEP 1000 *************")
 
-                        bReceivedSize = TCP.Read(bReceivedData, 0, bReceivedData.Length)
+                        If TCP.DataAvailable Then
+                            bReceivedSize = TCP.Read(bReceivedData, 0, bReceivedData.Length)
+                        End If
+                        strdisplayData = System.Text.Encoding.ASCII.GetString(bReceivedData, 0, bReceivedSize)
 
                         ' The dialog is shown whether or not a reply came back. Yes reopens this
                         ' form modally, Cancel sets the keep-trying and trace flags and resends
@@ -309,6 +314,9 @@ Public Class FrmCommunication
 
                 Catch ex As Exception
                     GenerelleFunktionerFiler.SkrivFejl(116, "E", My.Resources.Resources.medd0116, "", "", "")
+                Finally
+                    If TCP IsNot Nothing Then TCP.Close()
+                    client.Close()
                 End Try
 
             Case 3
@@ -394,10 +402,11 @@ Public Class FrmCommunication
     Private Sub BtnPingandSave_Click(sender As Object, e As EventArgs) Handles btnConnect.Click
         Dim client As TcpClient
         Dim blnIsNumber As Boolean
+        Dim intPort As Integer
 
-        ' True here means the text did not parse. TryParse writes its result straight into
-        ' PubData.BellIP.BellIPport, so this button changes the stored port even without Save.
-        blnIsNumber = Not Integer.TryParse(txtMelnovikLANport.Text, PubData.BellIP.BellIPport)
+        ' True here means the text did not parse. TryParse writes its result into a local
+        ' variable, so this button does not change the stored port.
+        blnIsNumber = Not Integer.TryParse(txtMelnovikLANport.Text, intPort)
         If blnIsNumber Then
             MsgBox("Portnumber must be numeric", MsgBoxStyle.Exclamation, "Portnumber")
             txtMelnovikLANport.Focus()
@@ -410,8 +419,9 @@ Public Class FrmCommunication
                 MsgBox("TCP connection succesfull on IP adr = " & txtLANaddress.Text & " Port = " & txtMelnovikLANport.Text)
                 client.Close()
             Catch ex As SocketException
+                client.Close()
 
-                MsgBox(My.Resources.Resources.controlMenuCommunication1 & " " & PubData.BellIP.BellIPaddress & " Port: " & PubData.BellIP.BellIPport & vbCrLf & My.Resources.Resources.controlMenuCommunication2 & vbCrLf & My.Resources.Resources.controlMenuCommunication3 & vbCrLf & My.Resources.Resources.controlMenuCommunication4)
+                MsgBox(My.Resources.Resources.controlMenuCommunication1 & " " & txtLANaddress.Text & " Port: " & txtMelnovikLANport.Text & vbCrLf & My.Resources.Resources.controlMenuCommunication2 & vbCrLf & My.Resources.Resources.controlMenuCommunication3 & vbCrLf & My.Resources.Resources.controlMenuCommunication4)
             End Try
             Me.Cursor = Cursors.Default
 
@@ -433,9 +443,13 @@ Public Class FrmCommunication
             Exit Sub
         End If
 
-        ' Only the address is validated above. CInt raises an exception when the port text is not
-        ' numeric.
-        PingHelper.PerformPing(txtLANaddress.Text, CInt(txtMelnovikLANport.Text), pingOk)
+        ' Only the address is validated above. The port text is checked here before the ping.
+        Dim intPort As Integer
+        If Not Integer.TryParse(txtMelnovikLANport.Text, intPort) Then
+            MsgBox("Portnumber must be numeric", MsgBoxStyle.Exclamation, "Portnumber")
+            Exit Sub
+        End If
+        PingHelper.PerformPing(txtLANaddress.Text, intPort, pingOk)
 
         If pingOk Then
             GenerelleFunktionerFiler.SkrivFejl(3700, "I", My.Resources.Resources.medd3700, "", "", "")
@@ -472,14 +486,13 @@ Public Class FrmCommunication
             Try
                 InsertComports()
                 Debug.Print("Line " & New StackTrace(New StackFrame(True)).GetFrame(0).GetFileLineNumber() & "  FrmCommunication Serial port = " & PubComport.PortName & " opened ")
-                PubComport.Write("$WIFI;FLA:""" & PubData.WiFi.SSDI & """,""" & PubData.WiFi.WiFiPW & """,""" & PubData.WiFi.WiFiAddress & """,""" & PubData.WiFi.WiFiPort & PubData.WiFi.WiFiGW & """,""" & PubData.WiFi.WiFiCode & """)")
+                PubComport.Write("$WIFI;FLA:""" & PubData.WiFi.SSDI & """,""" & PubData.WiFi.WiFiPW & """,""" & PubData.WiFi.WiFiAddress & """,""" & PubData.WiFi.WiFiPort & """,""" & PubData.WiFi.WiFiGW & """,""" & PubData.WiFi.WiFiCode & """)")
                 ' This is the same line as the one sent, but with the password masked for the
                 ' debug output.
-                Debug.Print("$WIFI;FLA:""" & PubData.WiFi.SSDI & """,""" & "********" & """,""" & PubData.WiFi.WiFiAddress & """,""" & PubData.WiFi.WiFiPort & PubData.WiFi.WiFiGW & """,""" & PubData.WiFi.WiFiCode & """)")
+                Debug.Print("$WIFI;FLA:""" & PubData.WiFi.SSDI & """,""" & "********" & """,""" & PubData.WiFi.WiFiAddress & """,""" & PubData.WiFi.WiFiPort & """,""" & PubData.WiFi.WiFiGW & """,""" & PubData.WiFi.WiFiCode & """)")
 
 
                 strBtns = ""
-                PubComport.Write("$Btns;FLA:")
                 For intBtnName = 1 To 12
                     strBtns += """" & PubBtnNames(intBtnName) & """"
                     If intBtnName <> 12 Then strBtns += ","
