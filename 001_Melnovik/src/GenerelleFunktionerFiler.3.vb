@@ -8,7 +8,7 @@ Partial Module GenerelleFunktionerFiler
     ''' <returns>Fil ok</returns>
     Friend Function IndlaesMelnovikDat(Optional MelnovikFil As String = "") As Boolean
         ' The result is True only after both passes finish. Every Exit Function below returns the
-        ' Boolean default, False, and leaves PubData holding whatever was read up to that point.
+        ' Boolean default, False, and leaves PubData holding the configuration it had before the call.
         Dim FilNavn As String
         Dim FilOK As Boolean
         Dim nowTime As DateTime
@@ -29,9 +29,8 @@ Partial Module GenerelleFunktionerFiler
         Dim ClockNew As ClassMelnovikfil
 
         ClockNew = New ClassMelnovikfil
-        ' PubData is replaced by the new, empty object before anything is read. Whatever it held
-        ' before is gone, even when the load stops on an error further down.
-        PubData = ClockNew
+        ' The file is read into the new object. PubData is only replaced once the whole file has
+        ' been read without an error.
 
         FilOK = False
         ' An empty argument loads the current file name held in PubAktuelMelnovikFilnavn.
@@ -215,8 +214,6 @@ Partial Module GenerelleFunktionerFiler
                                 .BellIP.BellIPport=CStr(Str2Tal(CurrentField(2)))
 
                                 '----- Lades ind i PubData til brug ved konfiguration, men heller ikke skrevet ud
-                                PubData.BellIP.BellIPaddress = .BellIP.BellIPaddress
-                                PubData.BellIP.BellIPport = .BellIP.BellIPport
 
                             Case UCase(conDatatypeWiFi)  'conindlæsWiFi
                                 .WiFi.SSDI=Str2ValidStr(CurrentField(1))
@@ -852,7 +849,7 @@ Partial Module GenerelleFunktionerFiler
 
         End If
 
-        ' PubData is assigned again before SorterProgrammer, which takes no arguments.
+        ' PubData is assigned before SorterProgrammer, which takes no arguments.
         ClockNew.BeregnKlokkespilVarigheder()
         PubData = ClockNew
         SorterProgrammer()
