@@ -369,6 +369,10 @@ Partial Module GenerelleFunktionerFiler
             ' Any failure while writing ends the save here. The .tmp file is not renamed, so no
             ' new .dat file appears.
             SkrivFejl(1039, "E", My.Resources.medd1039 & vbNewLine & PubSystemfejlMedd, Err.Number, Err.Description, "")
+            Try
+                datafil?.Dispose()
+            Catch
+            End Try
             Return False
         End Try
 
@@ -396,7 +400,7 @@ Partial Module GenerelleFunktionerFiler
             ' If the first rename fails with an IOException, it is tried once more with a time one
             ' millisecond later. This second attempt is outside any Try, so a further failure goes
             ' to the caller instead of being logged here.
-            nyeDatoer = New Date((nu.Year), (nu.Month), (nu.Day), (nu.Hour), (nu.Minute), (nu.Second), (nu.Millisecond + 1))
+            nyeDatoer = nu.AddMilliseconds(1)
             nykorrektfilnavn = "Melnovik" & Date2FilStr(nyeDatoer) & ".dat"
             My.Computer.FileSystem.RenameFile(datafilnavn, nykorrektfilnavn)
 
