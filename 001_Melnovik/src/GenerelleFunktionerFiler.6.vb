@@ -539,9 +539,15 @@ Partial Module GenerelleFunktionerFiler
                                                         FileIO.SearchOption.SearchTopLevelOnly,
                                                         "DP2000*.hex")
 
-                ' This picks the greatest full path by string comparison, not by version number.
-                ' So "DP2000 1.9.0.hex" wins over "DP2000 1.10.0.hex".
-                If jp > strMax Then strMax = jp
+                ' This picks the greatest version number, so "DP2000 1.10.0.hex" wins over
+                ' "DP2000 1.9.0.hex". Names without a valid version are compared as strings.
+                Dim strJpVer As String = HexVersion(jp)
+                Dim strMaxVer As String = HexVersion(strMax)
+                If ErDP2000VersionOK(strJpVer, strJpVer) AndAlso ErDP2000VersionOK(strMaxVer, strMaxVer) Then
+                    If Not ErDP2000VersionOK(strMaxVer, strJpVer) Then strMax = jp
+                ElseIf jp > strMax Then
+                    strMax = jp
+                End If
 
             Next
 
@@ -554,6 +560,10 @@ Partial Module GenerelleFunktionerFiler
 
         Return strMax
 
+    End Function
+
+    Private Function HexVersion(Filnavn As String) As String
+        Return Replace(Trim(Mid(System.IO.Path.GetFileNameWithoutExtension(Filnavn), 7)), "_", ".")
     End Function
 
     Public Function FindSenesteDP2000Version() As String
