@@ -320,7 +320,7 @@ Partial Module GenerelleFunktionerFiler
         Linie += "Ports," & PubIni.PorteTilBrug & "," & PubIni.OpenHandling & vbNewLine
         For I As Integer = 0 To PubIni.VidPid.Count - 1
             ' Each entry is split as 4 + 4 characters to match how IndlaesInifil joins them.
-            Linie += "VidPid," + PubIni.VidPid(I).Substring(0, 4) + "," + PubIni.VidPid(I).Substring(4, 4) + vbNewLine
+            Linie += "VidPid," + Mid(PubIni.VidPid(I), 1, 4) + "," + Mid(PubIni.VidPid(I), 5, 4) + vbNewLine
         Next
         ' These are written even when empty. "Key," reads back as two fields, so the load still
         ' accepts them.
@@ -405,12 +405,16 @@ Partial Module GenerelleFunktionerFiler
                         My.Computer.FileSystem.RenameFile(MelnovikFileList(Index), NytNavn)
                     Catch ex As IO.IOException
                         ' Hvis den nuværende filnavn allerede findes, 1 ms højere
-                        Dim NaesteDato As Date = New DateTime(PubSenesteDatDato.Year, PubSenesteDatDato.Month, PubSenesteDatDato.Day, PubSenesteDatDato.Hour, PubSenesteDatDato.Minute, PubSenesteDatDato.Second, PubSenesteDatDato.Millisecond + 1)
+                        Dim NaesteDato As Date = PubSenesteDatDato.AddMilliseconds(1)
                         NytNavn = "Melnovik" & Date2FilStr(NaesteDato) & ".dat"
-                        My.Computer.FileSystem.RenameFile(MelnovikFileList(Index), NytNavn)
+                        Try
+                            My.Computer.FileSystem.RenameFile(MelnovikFileList(Index), NytNavn)
+                        Catch ex2 As IO.IOException
+                            NytNavn = My.Computer.FileSystem.GetName(MelnovikFileList(Index))
+                        End Try
                     End Try
-                    ' The newest file lies after DatoBell, so the last index is always renamed.
-                    ' This therefore ends pointing at the renamed newest file.
+                    ' The newest file lies after DatoBell, so the last index is always handled.
+                    ' This therefore ends pointing at the newest file, renamed where possible.
                     PubAktuelMelnovikFilnavn = My.Computer.FileSystem.CombinePath(PubIni.Datafilsti, NytNavn)
                 End If
             Next
