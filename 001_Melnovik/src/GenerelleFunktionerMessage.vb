@@ -121,10 +121,10 @@ Module GenerelleFunktionerMessage
             + frmMessagebox.PicIkon.Left
 
         ' Minimum client width for the button row. With PicIkon.Left 12, button width 75 and three
-        ' buttons: 12 + 225 + Fix(12.5) = 249.
+        ' buttons: 12 + 225 + Fix(30) = 267.
         iBredde = CInt(frmMessagebox.PicIkon.Left _
                      + frmMessagebox.btnKnap1.Width * rKnapAntal _
-                     + Fix(frmMessagebox.btnKnap1.Width / 12 * (rKnapAntal - 1)))
+                     + Fix(frmMessagebox.btnKnap1.Width / 5 * (rKnapAntal - 1)))
 
         ' This only ever widens the form; it never shrinks it below the width for the text.
         If iBredde > frmMessagebox.ClientSize.Width Then
