@@ -100,9 +100,12 @@ Module JPPrintFormClass
 
             Dim myGraphics As Graphics = JPForm.CreateGraphics()
             Dim s As Size = JPForm.Size
+            If memoryImage IsNot Nothing Then memoryImage.Dispose()
             memoryImage = New Bitmap(s.Width, s.Height, myGraphics)
+            myGraphics.Dispose()
             Dim memoryGraphics As Graphics = System.Drawing.Graphics.FromImage(memoryImage)
             memoryGraphics.CopyFromScreen(JPForm.Location.X, JPForm.Location.Y, 0, 0, s)
+            memoryGraphics.Dispose()
 
             JPPrintDialog.AllowPrintToFile = False
             JPDocument.DocumentName = DocumentName
