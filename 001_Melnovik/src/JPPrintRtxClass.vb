@@ -122,6 +122,7 @@ Module JPPrintRtxClass
             While PrintLincount < LinesPerPage - 1
 
                 Dim PrintLine As String = PrintLinier(AktuelPrintlinienr)
+                AktuelFont.Dispose()
                 AktuelFont = New Font(LineFont, PrintFontStyle(AktuelPrintlinienr))
 
                 ReDim Tabstops(PrintTabs(AktuelPrintlinienr).Tabs.GetUpperBound(0))
@@ -137,9 +138,15 @@ Module JPPrintRtxClass
                 If AktuelPrintlinienr > PrintLinier.GetUpperBound(0) Then
                     AktuelPrintlinienr = 0
                     e.HasMorePages = False
+                    AktuelFont.Dispose()
                     Exit Sub
                 End If
             End While
+            AktuelFont.Dispose()
+        End Sub
+
+        Private Sub JPDocument_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles JPDocument.BeginPrint
+            Sidenr = 0
         End Sub
 
         Public Sub Print(ByVal JPRtx As System.Windows.Forms.RichTextBox)
@@ -164,6 +171,7 @@ Module JPPrintRtxClass
                 ' Aktiviserer teksten i JPRtx fra "oven"
 
                 JPRtx.SelectionStart = 0 ' Zet i selection start
+                JPRtx.SelectionLength = 0
                 For Counter1 = 0 To PrintLinier.GetUpperBound(0)
                     ' Der tilføjes dimension til Tabs() for at kunne
                     ' håndtere antallet af tab i linien
