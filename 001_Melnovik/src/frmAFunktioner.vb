@@ -236,9 +236,9 @@ Public Class frmAFunktioner
             lvwItem.Text = TempAFunktion(i).Funktion
             lvwItem.SubItems.Add(TempFunktionsnavn(i).Navn)
             ' Outputs are shown as two-digit numbers joined by commas; outputs {3, 12} show as
-            ' "03,12". Udgang(0) is read unconditionally, so every listed function needs at least
-            ' one output.
-            Typ = Format(TempFunktionsnavn(i).Udgang(0), "00")
+            ' "03,12". A function without outputs shows an empty column.
+            Typ = ""
+            If TempFunktionsnavn(i).Udgang.Length > 0 Then Typ = Format(TempFunktionsnavn(i).Udgang(0), "00")
             For j = 1 To TempFunktionsnavn(i).Udgang.GetUpperBound(0)
                 Typ &= "," & Format(TempFunktionsnavn(i).Udgang(j), "00")
             Next
@@ -561,9 +561,10 @@ Public Class frmAFunktioner
         TempFunktionsnavn(Ind).Navn = txtNavn.Text
         TempAFunktion(Ind).Gentagelsesantal = Str2Tal(txtGentagelse.Text)
         Linie = -1
-        ' Slag starts as an empty array with upper bound -1. Linie is the running last index,
-        ' which GetSlag advances by reference for each kept row.
+        ' Slag and Udgang start as empty arrays with upper bound -1. Linie is the running last
+        ' index, which GetSlag advances by reference for each kept row.
         ReDim TempAFunktion(Ind).Slag(Linie)
+        ReDim TempFunktionsnavn(Ind).Udgang(Linie)
 
         GetSlag(Ind, Linie, txtForsink1.Text, txtPuls1.Text, txtPause1.Text, cboUdgang1.Text)
         GetSlag(Ind, Linie, txtForsink2.Text, txtPuls2.Text, txtPause2.Text, cboUdgang2.Text)
@@ -587,7 +588,8 @@ Public Class frmAFunktioner
         ' outputs are added.
         lvwItem.Text = txtFunktion.Text
         lvwItem.SubItems.Add(txtNavn.Text)
-        Text = Format(TempFunktionsnavn(Ind).Udgang(0), "00")
+        Text = ""
+        If TempFunktionsnavn(Ind).Udgang.Length > 0 Then Text = Format(TempFunktionsnavn(Ind).Udgang(0), "00")
         For Linie = 1 To TempFunktionsnavn(Ind).Udgang.GetUpperBound(0)
             Text &= "," & Format(TempFunktionsnavn(Ind).Udgang(Linie), "00")
         Next

@@ -217,6 +217,33 @@ Public Class EditorTests
         F.Close()
     End Sub
 
+    ' frmAFunktioner: a new controlled function keeps its strokes and their outputs; one with no
+    ' strokes is listed and saved without outputs.
+    <Fact>
+    Public Sub StyredeFunktioner_SlagOgUdgangeGemmes_UdenSlagIngenUdgange()
+        Dim F = Aaben(Of frmAFunktioner)()
+        F.btnAdd.PerformClick()
+        F.txtFunktion.Text = "A3"
+        F.txtNavn.Text = "Tom"
+        F.txtGentagelse.Text = "1"
+        F.OK_Button.PerformClick()
+        F.btnAdd.PerformClick()
+        F.txtFunktion.Text = "A2"
+        F.txtNavn.Text = "Styret"
+        F.txtGentagelse.Text = "2"
+        F.txtForsink1.Text = "100"
+        F.txtPuls1.Text = "200"
+        F.txtPause1.Text = "300"
+        F.cboUdgang1.SelectedIndex = 1
+        F.OK_Button.PerformClick()
+        Assert.Equal({"02", ""}, F.livFunktioner.Items.Cast(Of ListViewItem).Select(Function(I) I.SubItems(2).Text).ToArray())
+        F.OK_Button.PerformClick()
+        Assert.Equal(DialogResult.OK, F.DialogResult)
+        Assert.Empty(Meddelelser)
+        Assert.Equal(1200, PubData.GetFunktionsVarighed("A2"))
+        Assert.Equal({"2", ""}, {PubData.GetFunktionsmap("A2"), PubData.GetFunktionsmap("A3")})
+    End Sub
+
     <Fact>
     Public Sub Password_GemmesKrypteretForForhandlerOgBruger_AfviserForskelligeIndtastninger()
         Dim F = Aaben(Of frmPassword)()
