@@ -567,6 +567,7 @@ Partial Public Class frmControl
                                                                             PubFileEncoding)
                                     Catch ex As Exception
                                         SkrivFejl(328, "E", $"{medd0328}{vbNewLine}{PubSystemfejlMedd}", Err.Number, Err.Description, "")
+                                        Exit Sub
                                     End Try
                                     SkrivFejl(329, "I", medd0329, pFilstien, "", "")
                                 Else
