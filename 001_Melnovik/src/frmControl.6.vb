@@ -220,7 +220,7 @@ Partial Public Class frmControl
 #Region "DP2000"
 
     Private Sub SynkroniserTårnurDp2000ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SynkroniserTårnurDp2000ToolStripMenuItem.Click
-        If Not ProevStartForbindelse() Then StartCOMVER("Manuel")
+        If Not ProevStartForbindelse() Then Exit Sub
 
         ' Stopper først tårnurskørsel, dernæst Aflæs tårnur, dernæst Beregn
         If GenerelleFunktionerFiler.SkrivSpg(602, "N", My.Resources.medd0602a & vbCrLf & vbCrLf &
