@@ -305,6 +305,7 @@ Partial Public Class frmControl
     End If
 
     'Gennemløb udgangene
+    Dim bMsTalt As Boolean = False
     For iUdgang = UdgangeVist.GetLowerBound(0) To UdgangeVist.GetUpperBound(0)
 
       ' Only Aktiv = 1 is handled; BlokerUdgang treats Aktiv = 2 as blocked.
@@ -318,7 +319,10 @@ Partial Public Class frmControl
             Select Case Strings.Left(PubAktuelStatus.AktuelFunktion(0), 1)
               Case "A"
                 'Mister
-                iMsTæller += TimerTid.Interval
+                If Not bMsTalt Then
+                  iMsTæller += TimerTid.Interval
+                  bMsTalt = True
+                End If
                 For iPulsTeller = ManMS.GetLowerBound(0) To ManMS.GetUpperBound(0)
                   If iMsTæller = ManMS(iPulsTeller) Then
                   End If
