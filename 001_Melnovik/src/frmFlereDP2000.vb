@@ -1,3 +1,5 @@
+Imports System.Collections.Generic
+
 Public Class frmFlereDP2000
 
     Dim OpdaterType As String
@@ -60,6 +62,9 @@ Public Class frmFlereDP2000
                     End If
                 End If
             Next
+            ' Renamed folders first get a temporary name and take their new names after the loop,
+            ' so one folder may take another's old name or change only its letter case.
+            Dim omdoeb As New List(Of KeyValuePair(Of String, String))
             For Each lvitem As ListViewItem In livKonfig.Items
                 ' Equal columns mean the entry is untouched. A name edited back to its original
                 ' also lands here and needs no disk action.
@@ -84,7 +89,9 @@ Public Class frmFlereDP2000
                         'Omdøb.
                         Dim kdo As String = My.Computer.FileSystem.CombinePath(CurrentKonfigSti, lvitem.SubItems(1).Text)
                         Try
-                            My.Computer.FileSystem.RenameDirectory(kdo, lvitem.SubItems(0).Text)
+                            Dim tmpNavn As String = Guid.NewGuid().ToString("N")
+                            My.Computer.FileSystem.RenameDirectory(kdo, tmpNavn)
+                            omdoeb.Add(New KeyValuePair(Of String, String)(My.Computer.FileSystem.CombinePath(CurrentKonfigSti, tmpNavn), lvitem.SubItems(0).Text))
                         Catch ex As Exception
                             SkrivFejl(3145, "N", My.Resources.medd3145 & vbNewLine & PubSystemfejlMedd, Err.Number, Err.Description, kdo)
                             Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
@@ -93,6 +100,16 @@ Public Class frmFlereDP2000
                         End Try
                     End If
                 End If
+            Next
+            For Each par As KeyValuePair(Of String, String) In omdoeb
+                Try
+                    My.Computer.FileSystem.RenameDirectory(par.Key, par.Value)
+                Catch ex As Exception
+                    SkrivFejl(3145, "N", My.Resources.medd3145 & vbNewLine & PubSystemfejlMedd, Err.Number, Err.Description, par.Key)
+                    Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+                    Me.Close()
+                    Exit Sub
+                End Try
             Next
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
@@ -274,6 +291,7 @@ Public Class frmFlereDP2000
         Or InStr(txtNavn.Text, ",") > 0 _
         Or InStr(txtNavn.Text, "/") > 0 _
         Or InStr(txtNavn.Text, "\") > 0 _
+        Or InStr(txtNavn.Text, ":") > 0 _
         Or InStr(txtNavn.Text, ">") > 0 _
         Or InStr(txtNavn.Text, "<") > 0 _
         Or InStr(txtNavn.Text, "?") > 0 _
@@ -282,7 +300,7 @@ Public Class frmFlereDP2000
         Or InStr(txtNavn.Text, Chr(34)) > 0 _
         Or InStr(txtNavn.Text, "'") > 0 Then
             'Der er ugyldige tegn i navnet
-            SkrivFejl(3146, "N", My.Resources.medd3146, ",./\><?|*""'", "", "")
+            SkrivFejl(3146, "N", My.Resources.medd3146, ",./\:><?|*""'", "", "")
             txtNavn.Select()
         Else
             ' The active data folder is never listed, so a name that matches it is rejected here.
@@ -300,7 +318,7 @@ Public Class frmFlereDP2000
 
                 For Each currentItem As ListViewItem In livKonfig.Items
                     If currentItem.Index <> tmpSelectedIndex Then
-                        If currentItem.Text = txtNavn.Text Then
+                        If UCase(currentItem.Text) = UCase(txtNavn.Text) Then
                             'Elementets navn er identisk med et eksisterende element
                             SkrivFejl(3148, "N", My.Resources.medd3148, txtNavn.Text, "", "")
                             Return

@@ -359,6 +359,7 @@ Public Class EditorTests
         PubIni.Datafilsti = Directory.CreateDirectory(Path.Combine(Mappe, "Standard")).FullName
         Directory.CreateDirectory(Path.Combine(Mappe, "Kapel"))
         Directory.CreateDirectory(Path.Combine(Mappe, "Gammel"))
+        File.WriteAllText(Path.Combine(Directory.CreateDirectory(Path.Combine(Mappe, "Kor")).FullName, "Kor.txt"), "")
         Dim StodAaben As Boolean
         Handlinger.Enqueue(Sub(D)
                                Dim F = CType(D, frmFlereDP2000)
@@ -378,6 +379,11 @@ Public Class EditorTests
                                                  F.btnModify.PerformClick()
                                                  F.txtNavn.Text = "Kapellet"
                                                  F.OK_Button.PerformClick()
+                                                 ' Kor tager Kapels gamle navn.
+                                                 Vaelg("Kor")
+                                                 F.btnModify.PerformClick()
+                                                 F.txtNavn.Text = "Kapel"
+                                                 F.OK_Button.PerformClick()
                                                  Vaelg("Gammel")
                                                  F.btnDelete.PerformClick()
                                                  F.OK_Button.PerformClick()
@@ -386,7 +392,8 @@ Public Class EditorTests
         Assert.Equal(DialogResult.OK, New frmFlereDP2000().ShowDialog())
         Assert.True(StodAaben)
         Assert.Equal({3147, 3140, 3143}, Meddelelser)
-        Assert.Equal({"Kapellet", "Kirke2", "Standard"}, Directory.GetDirectories(Mappe).Select(Function(M) Path.GetFileName(M)).OrderBy(Function(M) M).ToArray())
+        Assert.True(File.Exists(Path.Combine(Mappe, "Kapel", "Kor.txt")))
+        Assert.Equal({"Kapel", "Kapellet", "Kirke2", "Standard"}, Directory.GetDirectories(Mappe).Select(Function(M) Path.GetFileName(M)).OrderBy(Function(M) M).ToArray())
     End Sub
 
 End Class
