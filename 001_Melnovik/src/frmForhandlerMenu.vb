@@ -266,7 +266,7 @@ Public Class frmForhandlerMenu
         End If
 
         If ErFunkTilladt(bmLogonNiveau.IngenLogon, bmFunkkrav.Klokkekoncert, True) Then
-            TxT = TxT & vbCrLf & vbTab & My.Resources.dmnuNoderSomPLNOTE & " " & Boolean2Cbo(PubData.HW.PLNOTE)
+            TxT = vbCrLf & vbTab & My.Resources.dmnuNoderSomPLNOTE & " " & Boolean2Cbo(PubData.HW.PLNOTE)
             rtxKonfiguration.AppendText(TxT & vbCrLf)
         End If
 

@@ -83,6 +83,11 @@ Public Class StartTests
         F.KonfigurationToolStripMenuItem.PerformClick()
         Assert.Equal({"P001", "P010"}, F.livProgrammer.Items.Cast(Of ListViewItem).Select(Function(I) I.Text).ToArray())
         Assert.Equal("01 Tenor klokke", F.livUdgangStatus.Items(0).Text)
+        ' Uden forbindelse står det én gang i menuens konfigurationstekst.
+        Using M As New frmForhandlerMenu
+            M.Dan_Konfig_HW()
+            Assert.Single(Regex.Matches(M.rtxKonfiguration.Text, "Ingen forbindelse til DP2000"))
+        End Using
     End Sub
 
     <Fact>
