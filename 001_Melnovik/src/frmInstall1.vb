@@ -40,9 +40,9 @@ Public Class frmInstall1
         ' Default filplacering afhængig af Windows-versionen
         Dim OS As Integer
         Try
-            ' Only the first character of the version string is read as the major version; if it
+            ' The part of the version string before the first dot is read as the major version; if it
             ' cannot be read, 6 is used, giving the public documents folder.
-            OS = Str2Tal(Mid(My.Computer.Info.OSVersion, 1, 1))
+            OS = Str2Tal(Split(My.Computer.Info.OSVersion, ".")(0))
         Catch ex As Exception
             OS = 6
         End Try
