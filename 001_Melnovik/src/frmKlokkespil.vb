@@ -703,7 +703,7 @@ Public Class frmKlokkespil
 
     Private Sub txtImportFilnavn_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtImportFilnavn.Leave
 
-        txtImportFilnavn.Text = GenerelleFunktionerFelter.FormatInputHms(txtImportFilnavn.Text)
+        txtImportFilnavn.Text = GenerelleFunktionerFelter.FormatInputString(txtImportFilnavn.Text)
     End Sub
 
     Private Sub txtImportFilnavn_TextChanged(sender As Object, e As EventArgs) Handles txtImportFilnavn.TextChanged
