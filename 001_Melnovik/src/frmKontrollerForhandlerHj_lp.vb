@@ -246,6 +246,8 @@ Public Class frmKontrollerForhandlerHjælp
                     My.Computer.FileSystem.RenameFile(TempFilnavn, My.Computer.FileSystem.GetName(Filnavn))
                 Catch ex As Exception
                     SkrivFejl(3508, "E", String.Format(My.Resources.medd3508, TempFilnavn, Filnavn) & vbNewLine & PubSystemfejlMedd, CStr(Err.Number), Err.Description, "")
+                    DialogResult = Windows.Forms.DialogResult.Cancel
+                    Me.Close()
                     Exit Sub
                 End Try
 
