@@ -182,10 +182,10 @@ Public Class frmKontrollerOpdatering
                 If Versionsnumre.Length >= 3 Then
                     If Str2Tal(Versionsnumre(0)) > My.Application.Info.Version.Major Then
                         OpdatDone = True
-                    Else
+                    ElseIf Str2Tal(Versionsnumre(0)) = My.Application.Info.Version.Major Then
                         If Str2Tal(Versionsnumre(1)) > My.Application.Info.Version.Minor Then
                             OpdatDone = True
-                        Else
+                        ElseIf Str2Tal(Versionsnumre(1)) = My.Application.Info.Version.Minor Then
                             If Str2Tal(Versionsnumre(2)) > My.Application.Info.Version.Build Then
                                 OpdatDone = True
                             End If
