@@ -98,7 +98,7 @@ Public Class frmMessagebox
                 GenerelleFunktionerHjaelp.VisHjaelp(Me, GenerelleFunktionerFelter.Str2Tal(lblTopicId.Text))
                 e.Handled = True
             End If
-        Else
+        ElseIf e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
             tmpTekst = "Melnovik"
             If GenerelleData.PubData IsNot Nothing Then
                 If GenerelleData.PubData.Bruger.Shortname <> "" Then tmpTekst = "Melnovik - " & GenerelleData.PubData.Bruger.Shortname
