@@ -38,6 +38,7 @@ Public Class frmVaelgDatadir
             SkrivFejl(1092, "E",   My.Resources.medd1092 & vbCrLf & PubSystemfejlMedd, CStr(Err.Number), Err.Description, "")
             Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
             Me.Close()
+            Exit Sub
         End Try
 		Me.Activate()
         If lbDataMappe.Items.Count > 0 Then
