@@ -39,6 +39,7 @@ Public Class frmVaelgModel
             ' Searches every subfolder of the application folder, not just the top level.
             For Each modelfil As String In My.Computer.FileSystem.GetFiles(My.Application.Info.DirectoryPath, FileIO.SearchOption.SearchAllSubDirectories, "Melnovik*.dat")
                 modelnavn = My.Computer.FileSystem.GetName(modelfil)
+                If Len(modelnavn) < 13 Then Continue For
                 ' Strips the first nine characters and the four-character extension, e.g.
                 ' Melnovik_Std.dat (16 chars) shows as Std (Mid from 10, length 3).
                 lbModelMappe.Items.Add(Mid(modelnavn, 10, Len(modelnavn) - 13))
@@ -50,6 +51,7 @@ Public Class frmVaelgModel
             SkrivFejl(1097, "E", My.Resources.medd1097 & vbCrLf & PubSystemfejlMedd, CStr(Err.Number), Err.Description, "")
             Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
             Me.Close()
+            Exit Sub
         End Try
 
         If lbModelMappe.Items.Count > 0 Then
