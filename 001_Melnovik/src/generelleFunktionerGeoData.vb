@@ -87,7 +87,7 @@ Bredde = Convert.ToDouble(Replace(linie(3), ".", PubNumberDecimalSeparator))
 If Bredde > 8000 Then GetBreddeLaengdeFromRMC = False : Exit Function
 If linie(4) = "S" Then Bredde = -Bredde
 Laengde = Convert.ToDouble(Replace(linie(5), ".", PubNumberDecimalSeparator))
-If Laengde > 16000 Then GetBreddeLaengdeFromRMC = False : Exit Function
+If Laengde > 18000 Then GetBreddeLaengdeFromRMC = False : Exit Function
 If linie(6) = "W" Then Laengde = -Laengde
 GetBreddeLaengdeFromRMC = True
 End Function
