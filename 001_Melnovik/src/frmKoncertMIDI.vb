@@ -407,7 +407,7 @@ Public Class frmKoncertMIDI
     ' --------------------------------------------------------------
     ' Validering af mededdelser
     Private Sub txtImportFilnavn_Leave(sender As Object, e As EventArgs) Handles txtImportFilnavn.Leave
-        txtImportFilnavn.Text = FormatInputHms(txtImportFilnavn.Text)
+        txtImportFilnavn.Text = FormatInputString(txtImportFilnavn.Text)
     End Sub
 
     ' --------------------------------------------------------------
