@@ -4,7 +4,7 @@ Imports System.Text.RegularExpressions
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Hovedvinduets dialoger (issue 5) gennem deres egne formularer: hver job giver sit resultat (vist,
+''' Hovedvinduets dialoger gennem deres egne formularer: hver job giver sit resultat (vist,
 ''' skrevet, kopieret, slettet, gemt, afleveret), og den fejl, formularen selv kontrollerer, standser
 ''' den.
 ''' </summary>

@@ -2,7 +2,7 @@ Imports System.Text.RegularExpressions
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Logon og passwords (issue 8) gennem frmLogon's egen OK: forkert password og for mange forsøg,
+''' Logon og passwords gennem frmLogon's egen OK: forkert password og for mange forsøg,
 ''' Demo med nyt password i frmPassword, dagspasswords, et gemt forhandlerpassword ved næste start;
 ''' frmDagsPW; KrypterPW og dagspasswords; demo-reglen i ErFunkTilladt.
 ''' </summary>

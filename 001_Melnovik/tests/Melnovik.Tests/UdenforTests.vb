@@ -6,7 +6,7 @@ Imports System.Text.RegularExpressions
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Jobs der ender i et program udenfor (issue 10): forhandlerhjælpen hentes fra update-serverens
+''' Jobs der ender i et program udenfor: forhandlerhjælpen hentes fra update-serverens
 ''' stand-in (stubs/UpdateServer, startet her på en fri port og nået som proxy) og lægges på plads ved
 ''' næste start; udskrifter går til pdf-printeren (stubs/printer/start-printer.sh skal køre).
 ''' </summary>
