@@ -1,24 +1,24 @@
 #!/usr/bin/env bash
-# Builds and starts the Melnovik program under Mono, in the working folder 001_Melnovik/run/.
+# Builds and starts the Melnovik program under Mono, in the working folder Melnovik/run/.
 # Without $DISPLAY it starts a virtual X display :99 for it.
 set -e
 cd "$(dirname "$0")"
 top=$(pwd)
-dotnet build 001_Melnovik/src/Melnovik.vbproj -nologo -v q -clp:ErrorsOnly
+dotnet build Melnovik/src/Melnovik.vbproj -nologo -v q -clp:ErrorsOnly
 dotnet build stubs/DP2000/DP2000Stub.vbproj -nologo -v q -clp:ErrorsOnly
 dotnet build stubs/UpdateServer/UpdateServer.vbproj -nologo -v q -clp:ErrorsOnly
 # The printer stand-in: CUPS with the default printer "PDF" (cups-pdf); a print lands in ~/PDF/.
 stubs/printer/start-printer.sh || echo "start.sh: no printer stand-in" >&2
 # Stand-in for the Windows call SetThreadExecutionState, loaded by Mono beside the exe.
-gcc -shared -fPIC -o 001_Melnovik/src/bin/Debug/net48/libkernel32.so stubs/kernel32/kernel32.c
+gcc -shared -fPIC -o Melnovik/src/bin/Debug/net48/libkernel32.so stubs/kernel32/kernel32.c
 # Stand-in for a MIDI input device, loaded by Mono in winmm's place beside NAudio.Midi.dll.
-gcc -shared -fPIC -pthread -o 001_Melnovik/src/bin/Debug/net48/libwinmm.so stubs/winmm/winmm.c
+gcc -shared -fPIC -pthread -o Melnovik/src/bin/Debug/net48/libwinmm.so stubs/winmm/winmm.c
 if [ -z "$DISPLAY" ]; then
   export DISPLAY=:99
   xdpyinfo >/dev/null 2>&1 || { Xvfb :99 -screen 0 1280x1024x24 -ac >/dev/null 2>&1 & sleep 1; }
 fi
-mkdir -p 001_Melnovik/run
-cd 001_Melnovik/run
+mkdir -p Melnovik/run
+cd Melnovik/run
 # Mono's VB file functions make folders of the backslash paths "C:\Brimeno\Melnovik" (ini) and
 # "<data folder>\Brimeno\Melnovik\Cfg" (the install dialog's data folder, here the working folder),
 # while its checks read them as single names: a link of each single name to the folder joins the two.
@@ -36,4 +36,4 @@ export MELNOVIK_MIDI_IN="$PWD/midi-in"
 (echo > /dev/tcp/127.0.0.1/8235) 2>/dev/null ||
   { mono "$top/stubs/UpdateServer/bin/Debug/net48/UpdateServer.exe" 8235 "$top/stubs/UpdateServer/www" > updateserver.log 2>&1 & }
 export http_proxy=http://127.0.0.1:8235/
-exec mono "$top/001_Melnovik/src/bin/Debug/net48/Melnovik.exe" "$@"
+exec mono "$top/Melnovik/src/bin/Debug/net48/Melnovik.exe" "$@"
