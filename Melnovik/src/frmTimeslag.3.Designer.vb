@@ -1,4 +1,0 @@
-Partial Class frmTimeslag
-    Inherits System.Windows.Forms.Form
-
-End Class
