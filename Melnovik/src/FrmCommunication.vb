@@ -331,7 +331,7 @@ Public Class FrmCommunication
 
         If (e.KeyCode = Keys.F1) Or (e.KeyCode = Keys.Help) Then
             ' 2000 is the help topic shown for this dialog.
-            GenerelleFunktionerHjaelp.VisHjaelp(Me, 2000)
+            GenerelleFunktionerHjaelp.VisHjaelp(Me, bmHjaelp.frmComPortnrTemp)
             e.Handled = True
         End If
 

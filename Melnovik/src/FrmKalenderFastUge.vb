@@ -510,7 +510,7 @@ Public Class FrmKalenderFastUge
     ''' </summary>
     Private Sub Sub_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If (e.KeyCode = Keys.F1) Or (e.KeyCode = Keys.Help) Then
-            VisHjaelp(Me, 1420)
+            VisHjaelp(Me, bmHjaelp.frmKalenderFastUge)
             e.Handled = True
         End If
     End Sub

@@ -660,7 +660,7 @@ Public Class FrmKalenderKonkret
     Private Sub Sub_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Hvis der tastes F1 eller Hjælp
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 1500)
+            VisHjaelp(Me, bmHjaelp.frmKalenderKonkret)
             e.Handled = True
         End If
         ' Escape closes the form even while an edit is pending.

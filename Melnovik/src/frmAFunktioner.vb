@@ -996,7 +996,7 @@ Public Class frmAFunktioner
         If e.KeyCode = Keys.F1 Or
            e.KeyCode = Keys.Help Then
             ' KeyPreview is on, so F1 is caught here whichever control has focus.
-            VisHjaelp(Me, 1060)
+            VisHjaelp(Me, bmHjaelp.frmAFunktioner)
             e.Handled = True
         End If
     End Sub

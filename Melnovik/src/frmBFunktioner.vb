@@ -346,7 +346,7 @@ Public Class frmBFunktioner
 
     Private Sub Sub_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            Call GenerelleFunktionerHjaelp.VisHjaelp(Me, 1080)
+            Call GenerelleFunktionerHjaelp.VisHjaelp(Me, bmHjaelp.frmBFunktioner)
             e.Handled = True
         End If
     End Sub

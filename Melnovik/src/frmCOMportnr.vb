@@ -10,7 +10,7 @@ Public Class frmCOMportnr
     ''' </summary>
     Private Sub Sub_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            Call GenerelleFunktionerHjaelp.VisHjaelp(Me, 1140)
+            Call GenerelleFunktionerHjaelp.VisHjaelp(Me, bmHjaelp.frmComPortnr)
             e.Handled = True
         End If
     End Sub

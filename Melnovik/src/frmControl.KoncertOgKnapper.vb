@@ -131,7 +131,7 @@ Partial Public Class frmControl
   End Sub
 
   Private Sub MelnovikHjælpToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MelnovikHjælpToolStripMenuItem.Click
-    VisHjaelp(Me, 1000) 'Kontrolvinduet
+    VisHjaelp(Me, bmHjaelp.frmControl) 'Kontrolvinduet
   End Sub
 
   Private Sub IndholdsfortegnelseToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles IndholdsfortegnelseToolStripMenuItem.Click

@@ -109,7 +109,7 @@ Partial Public Class frmControl
     End Sub
 
     Private Sub OpenFileDialog_HelpRequest(sender As Object, hlpevent As EventArgs) Handles OpenFileDialog.HelpRequest
-        VisHjaelp(Me, 1001)
+        VisHjaelp(Me, bmHjaelp.frmControl_Hent)
     End Sub
     Private Sub SendIndstillingerEmailToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SendIndstillingerEmailToolStripMenuItem.Click
         GenerelleFunktionerFiler.Skrivlog(513, "I", My.Resources.medd0513)

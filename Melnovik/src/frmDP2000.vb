@@ -114,7 +114,7 @@ Public Class frmDP2000
             cboDP2000Type.Select()
         End If
         ' Simulation can be changed only offline and at logon level 6 or above.
-        If PubLogonNiveau < 6 Or PubOnline Then
+        If PubLogonNiveau < bmLogonNiveau.Forhandler Or PubOnline Then
             cboSimulering.Enabled = False
         Else
             cboSimulering.Enabled = True
@@ -138,7 +138,7 @@ Public Class frmDP2000
     ''' </summary>
     Private Sub Sub_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 1240)
+            VisHjaelp(Me, bmHjaelp.frmDP2000)
             e.Handled = True
         End If
     End Sub

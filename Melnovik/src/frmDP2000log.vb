@@ -160,7 +160,7 @@ Public Class frmDP2000Log
     Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
 
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 1260)
+            VisHjaelp(Me, bmHjaelp.frmDP2000Log)
             e.Handled = True
         End If
 

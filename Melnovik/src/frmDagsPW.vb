@@ -120,12 +120,12 @@ Public Class frmDagsPW
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
             If PubLoginFunktion = "F" Then
                 If PubLogonNiveau = bmLogonNiveau.Brimeno Then
-                    VisHjaelp(Me, 1222)
+                    VisHjaelp(Me, bmHjaelp.frmDagsPW_Brimeno)
                 Else
-                    VisHjaelp(Me, 1221)
+                    VisHjaelp(Me, bmHjaelp.frmDagsPW_Forhandler)
                 End If
             Else
-                VisHjaelp(Me, 1220)
+                VisHjaelp(Me, bmHjaelp.frmDagsPW_Bruger)
             End If
             e.Handled = True
         End If

@@ -384,7 +384,7 @@ Public Class frmFlereDP2000
     Private Sub Sub_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 1280)
+            VisHjaelp(Me, bmHjaelp.frmFlereDP2000)
             e.Handled = True
         End If
 

@@ -959,7 +959,7 @@ Public Class frmForhandlerMenu
         SaetMenuerOgKnapper()
     End Sub
     Private Sub MelnovikhjælpToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MelnovikhjælpToolStripMenuItem.Click
-        VisHjaelp(Me, 1300)
+        VisHjaelp(Me, bmHjaelp.frmForhandlermenu)
     End Sub
     Private Sub OmMelnovikToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OmMelnovikToolStripMenuItem.Click
         Resultat = frmAbout.ShowDialog()
@@ -975,7 +975,7 @@ Public Class frmForhandlerMenu
     Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         '20110119
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 1300)
+            VisHjaelp(Me, bmHjaelp.frmForhandlermenu)
             e.Handled = True
         End If
     End Sub

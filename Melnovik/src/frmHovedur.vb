@@ -80,7 +80,7 @@ Public Class frmHovedur
     Private Sub Sub_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' The designer sets KeyPreview, so F1 reaches the form even when a combo box has focus.
         If e.KeyCode = System.Windows.Forms.Keys.F1 Or e.KeyCode = System.Windows.Forms.Keys.Help Then
-            GenerelleFunktionerHjaelp.VisHjaelp(Me, 1320)
+            GenerelleFunktionerHjaelp.VisHjaelp(Me, bmHjaelp.frmHovedur)
             e.Handled = True
         End If
     End Sub

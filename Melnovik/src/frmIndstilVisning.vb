@@ -78,7 +78,7 @@ Public Class frmIndstilVisning
 
     Private Sub Sub_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = System.Windows.Forms.Keys.F1 Or e.KeyCode = System.Windows.Forms.Keys.Help Then
-            VisHjaelp(CType(Me, System.Windows.Forms.Control), 1360)
+            VisHjaelp(Me, bmHjaelp.frmIndstilVis)
             e.Handled = True
         End If
     End Sub

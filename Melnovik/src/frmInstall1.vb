@@ -93,7 +93,7 @@ Public Class frmInstall1
         If e.KeyCode = Windows.Forms.Keys.F1 Or e.KeyCode = Windows.Forms.Keys.Help Then
             Dim Ctl As Control = Me
             ' KeyPreview is on, so F1 reaches this handler from any control on the form.
-            Call VisHjaelp(Ctl, 1380)
+            Call VisHjaelp(Ctl, bmHjaelp.frmInstall1)
             e.Handled = True
         End If
     End Sub

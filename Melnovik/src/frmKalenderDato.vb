@@ -370,7 +370,7 @@ Public Class frmKalenderDato
     Private Sub Sub_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is set on the form, so F1 is caught here whichever control has focus.
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(CType(Me, Control), 1400)
+            VisHjaelp(Me, bmHjaelp.frmKalenderDato)
             e.Handled = True
         End If
     End Sub

@@ -375,7 +375,7 @@ Public Class frmKalenderForskydelig
 
     Private Sub Sub_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 1440)
+            VisHjaelp(Me, bmHjaelp.frmKalenderForskydelig)
             e.Handled = True
         End If
     End Sub

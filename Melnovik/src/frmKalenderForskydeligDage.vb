@@ -457,7 +457,7 @@ Public Class frmKalenderForskydeligDage
 	Private Sub Sub_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) _
 	 Handles Me.KeyDown
 		If e.KeyCode = System.Windows.Forms.Keys.F1 Or e.KeyCode = System.Windows.Forms.Keys.Help Then
-			VisHjaelp(Me, 1460)
+			VisHjaelp(Me, bmHjaelp.frmKalenderForskydeligDage)
 			e.Handled = True
 		End If
 	End Sub

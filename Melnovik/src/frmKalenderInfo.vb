@@ -59,7 +59,7 @@ Public Class frmKalenderInfo
   Private Sub Sub_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
     ' KeyPreview is on, so F1 reaches this handler whichever control has focus.
     If (e.KeyCode = Windows.Forms.Keys.F1 Or e.KeyCode = Keys.Help) Then
-      VisHjaelp(Me, 1480)
+      VisHjaelp(Me, bmHjaelp.frmKalenderInfo)
       e.Handled = True
     End If
   End Sub

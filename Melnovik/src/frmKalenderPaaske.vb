@@ -427,7 +427,7 @@ Public Class frmKalenderPaaske
     ''' </summary>
     Private Sub Sub_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If (CType(e.KeyCode, System.Windows.Forms.Keys)) = System.Windows.Forms.Keys.F1 Or CType(e.KeyCode, System.Windows.Forms.Keys) = System.Windows.Forms.Keys.Help Then
-            Call VisHjaelp(CType(Me, Control), 1520)
+            Call VisHjaelp(Me, bmHjaelp.frmKalenderPaaske)
             e.Handled = True
         End If
     End Sub

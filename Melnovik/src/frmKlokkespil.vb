@@ -792,7 +792,7 @@ Public Class frmKlokkespil
     Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
 
         ' F1 reaches this handler from any control because KeyPreview is set on the form.
-        If (e.KeyCode = Keys.F1) Or (e.KeyCode = Keys.Help) Then GenerelleFunktionerHjaelp.VisHjaelp(Me, 2060) : e.Handled = True
+        If (e.KeyCode = Keys.F1) Or (e.KeyCode = Keys.Help) Then GenerelleFunktionerHjaelp.VisHjaelp(Me, bmHjaelp.frmKlokkespil) : e.Handled = True
     End Sub
 
     Private Sub frmControl_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp

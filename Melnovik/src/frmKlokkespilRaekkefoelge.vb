@@ -108,7 +108,7 @@ Public Class frmKlokkespilRaekkefoelge
 
     Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 2040)
+            VisHjaelp(Me, bmHjaelp.frmKlokkespilRaekkefoelge)
             e.Handled() = True
         End If
     End Sub

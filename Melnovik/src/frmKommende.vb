@@ -108,7 +108,7 @@ Public Class frmKommende
     Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         ' Hvis bruger trykker på F1-File eller Help-tasten åbnes Hjælp
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 1560)
+            VisHjaelp(Me, bmHjaelp.frmKommende)
             e.Handled = True
         End If
     End Sub

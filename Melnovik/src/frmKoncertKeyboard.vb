@@ -602,7 +602,7 @@ Public Class frmKoncertKeyboard
         Static ValueNr As Integer
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
             ' F1 and Help open help topic 2120, and play is not checked for them.
-            GenerelleFunktionerHjaelp.VisHjaelp(Me, 2120)
+            GenerelleFunktionerHjaelp.VisHjaelp(Me, bmHjaelp.frmKoncertKeyboard)
             e.Handled = True
         Else
             Debug.Print(String.Format("Line {1} frmKoncertKeyboard KeyCode = {0} ", e.KeyCode, New StackTrace(New StackFrame(True)).GetFrame(0).GetFileLineNumber()))

@@ -445,7 +445,7 @@ Public Class frmKoncertMIDI
     ' Key down
     Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 2100)
+            VisHjaelp(Me, bmHjaelp.frmKoncertMIDI)
             e.Handled = True
         End If
     End Sub

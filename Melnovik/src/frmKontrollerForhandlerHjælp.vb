@@ -379,7 +379,7 @@ Public Class frmKontrollerForhandlerHjælp
 
     Private Sub Sub_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-			GenerelleFunktionerHjaelp.VisHjaelp(Me, 2360)
+			GenerelleFunktionerHjaelp.VisHjaelp(Me, bmHjaelp.frmKontrollerForForhandlerHjælp)
 			e.Handled = True
 		End If
 	End Sub

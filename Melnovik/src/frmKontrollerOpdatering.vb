@@ -362,7 +362,7 @@ Public Class frmKontrollerOpdatering
     Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
 
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 2340)
+            VisHjaelp(Me, bmHjaelp.frmKontrollerForOpdatering)
             e.Handled = True
         End If
 

@@ -444,7 +444,7 @@ Public Class frmKopierTilMappe
     ''' </summary>
     Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 1580)
+            VisHjaelp(Me, bmHjaelp.frmKopierTilMappe)
             e.Handled = True
         End If
 

@@ -35,7 +35,7 @@ Public Class frmLineTrace
     'Modtag trykkede taster, som ikke anvendes af formen
     Private Sub Sub_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 64 + 1024 + 512)
+            VisHjaelp(Me, bmHjaelp.frmLineTrace)
             e.Handled = True
         End If
     End Sub

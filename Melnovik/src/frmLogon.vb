@@ -129,9 +129,9 @@ Public Class frmLogon
     Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
             If PubLogonNiveau = bmLogonNiveau.SuperBruger Then
-                VisHjaelp(Me, 1620)     'Superbruger
+                VisHjaelp(Me, bmHjaelp.frmLogon_Bruger)     'Superbruger
             Else
-                VisHjaelp(Me, 1621)     'Forhandler
+                VisHjaelp(Me, bmHjaelp.frmLogon_Forhandler)     'Forhandler
             End If
             e.Handled = True
         End If

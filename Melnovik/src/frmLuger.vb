@@ -334,7 +334,7 @@ Public Class frmLuger
           Handles Me.KeyDown
     ' KeyPreview is on, so F1 or Help reaches the form even when a child control has focus.
     If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-      VisHjaelp(Me, 1640)
+      VisHjaelp(Me, bmHjaelp.frmLuger)
       e.Handled = True
     End If
   End Sub

@@ -142,7 +142,7 @@ Public Class frmLukker
     Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then 'F1 = Hjælp    
-            GenerelleFunktionerHjaelp.VisHjaelp(Me, 2180)
+            GenerelleFunktionerHjaelp.VisHjaelp(Me, bmHjaelp.frmLukker)
             e.Handled = True
         End If
     End Sub

@@ -89,7 +89,7 @@ Public Class frmMIDISpor
 
     Private Sub Sub_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 32 + 2048)
+            VisHjaelp(Me, bmHjaelp.frmMIDISpor)
             e.Handled = True
         End If
     End Sub

@@ -246,9 +246,9 @@ Public Class frmNavn
         ' KeyPreview is set on the form, so these keys reach it even while a text box has focus.
         If (e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help) Then
             If PubLoginFunktion = "F" Then
-                VisHjaelp(Me, 1661)
+                VisHjaelp(Me, bmHjaelp.frmNavn_Forhandler)
             Else
-                VisHjaelp(Me, 1660)
+                VisHjaelp(Me, bmHjaelp.frmNavn_Bruger)
             End If
             e.Handled = True
         End If

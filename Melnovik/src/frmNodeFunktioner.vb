@@ -361,7 +361,7 @@ Public Class frmNodeFunktioner
     Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         ' KeyPreview is on, so F1 is caught here whichever control has focus.
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 2020)
+            VisHjaelp(Me, bmHjaelp.frmNodeFunktioner)
             e.Handled = True
         End If
     End Sub

@@ -60,7 +60,7 @@ Public Class frmPassword
     Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on, so F1 or Help reaches the form whichever control has focus.
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 1680)
+            VisHjaelp(Me, bmHjaelp.frmPassword)
             e.Handled = True
         End If
     End Sub

@@ -91,7 +91,7 @@ Friend Class frmRemoteDP433Tx
 
     Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 1720)
+            VisHjaelp(Me, bmHjaelp.frmRemoteDP433Tx)
             e.Handled = True
         End If
     End Sub

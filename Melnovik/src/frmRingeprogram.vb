@@ -430,7 +430,7 @@ Public Class frmRingeprogram
     Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on, so F1 reaches this handler from any control.
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 1760)
+            VisHjaelp(Me, bmHjaelp.frmRingeProgram)
             e.Handled = True
         End If
     End Sub

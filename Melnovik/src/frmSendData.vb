@@ -109,7 +109,7 @@ Public Class frmSendData
     Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         ' KeyPreview is on, so this works from any control.
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 1780)
+            VisHjaelp(Me, bmHjaelp.frmSendData)
             e.Handled = True
         End If
     End Sub

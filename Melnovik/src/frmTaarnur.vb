@@ -172,7 +172,7 @@ Public Class frmTaarnur
     Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on, so F1 or Help reaches the form whichever control has focus.
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 1880)
+            VisHjaelp(Me, bmHjaelp.frmTaarnur)
             e.Handled = True
         End If
     End Sub

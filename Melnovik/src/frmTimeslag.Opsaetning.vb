@@ -457,7 +457,7 @@ Partial Public Class frmTimeslag
         ' F1 and the Help key both open the help topic, and marking the key handled stops further
         ' processing.
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 1860)
+            VisHjaelp(Me, bmHjaelp.frmTimeslag)
             e.Handled = True
         End If
     End Sub

@@ -338,7 +338,7 @@ Public Class frmUdgange
 
     Private Sub Sub_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 1980)
+            VisHjaelp(Me, bmHjaelp.frmUdgange)
             e.Handled = True
         End If
     End Sub

@@ -642,7 +642,7 @@ Public Class frmUdgangstestIndspil
    Private Sub frmControl_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
 
       If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then       'Hjælpefunktion
-         VisHjaelp(Me, 2400)
+         VisHjaelp(Me, bmHjaelp.frmUdgangstestIndspil)
          e.Handled = True
       Else
 

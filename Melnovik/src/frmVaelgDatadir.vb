@@ -62,7 +62,7 @@ Public Class frmVaelgDatadir
 		
         ' KeyPreview is set, so F1 reaches the form even while the list has focus.
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 1940)
+            VisHjaelp(Me, bmHjaelp.frmVaelgDatadir)
             e.Handled = True
         End If
 		

@@ -72,7 +72,7 @@ Public Class frmVaelgModel
 
     Private Sub Sub_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 1960)
+            VisHjaelp(Me, bmHjaelp.frmVaelgModel)
             e.Handled = True
         End If
     End Sub

@@ -106,7 +106,7 @@ Partial Public Class frmVisFil
     Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         ' Trykkede der p <F1>.
         If e.KeyCode = Keys.F1 Or e.KeyCode = Keys.Help Then
-            VisHjaelp(Me, 1900)
+            VisHjaelp(Me, bmHjaelp.frmVisFil)
             e.Handled = True
         End If
     End Sub
