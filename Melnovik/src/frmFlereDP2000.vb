@@ -1,5 +1,3 @@
-Imports System.Collections.Generic
-
 Public Class frmFlereDP2000
 
     Dim OpdaterType As String
