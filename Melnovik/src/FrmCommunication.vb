@@ -399,15 +399,15 @@ Public Class FrmCommunication
         End Try
     End Sub
 
-    Private Sub BtnPingandSave_Click(sender As Object, e As EventArgs) Handles btnConnect.Click
+    Private Sub BtnConnect_Click(sender As Object, e As EventArgs) Handles btnConnect.Click
         Dim client As TcpClient
-        Dim blnIsNumber As Boolean
+        Dim blnNotNumber As Boolean
         Dim intPort As Integer
 
         ' True here means the text did not parse. TryParse writes its result into a local
         ' variable, so this button does not change the stored port.
-        blnIsNumber = Not Integer.TryParse(txtMelnovikLANport.Text, intPort)
-        If blnIsNumber Then
+        blnNotNumber = Not Integer.TryParse(txtMelnovikLANport.Text, intPort)
+        If blnNotNumber Then
             MsgBox("Portnumber must be numeric", MsgBoxStyle.Exclamation, "Portnumber")
             txtMelnovikLANport.Focus()
         Else

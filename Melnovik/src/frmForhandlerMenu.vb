@@ -699,7 +699,7 @@ Public Class frmForhandlerMenu
         Dim KlokkespilNr As Integer
         ' The section heading is printed only before the first program that passes the filter. If
         ' no program passes, the whole chime section is missing, heading included.
-        Dim HoveddeloverskrifTxTude As Boolean = False
+        Dim HoveddeloverskriftSkrevet As Boolean = False
         If PubData.Klokkespil Is Nothing Then Exit Sub
         ' Same empty-array rule as for ringing programs.
         If PubData.Klokkespil.GetUpperBound(0) < 0 Then Exit Sub
@@ -709,7 +709,7 @@ Public Class frmForhandlerMenu
             '         ringer noder op som de ikke er befordret til.
             '20151109 Klokkekoncerten er deaktiveret og erstattes af en kombination af kl
             If PubData.Klokkespil(KlokkespilNr).Programkode.ToUpper.StartsWith("CZZ") Or Not PubData.Klokkespil(KlokkespilNr).Programkode.ToUpper.StartsWith("CZ") Then
-                If HoveddeloverskrifTxTude = False Then
+                If HoveddeloverskriftSkrevet = False Then
                     rtxKonfiguration.SelectionFont = New System.Drawing.Font(rtxKonfiguration.Font, FontStyle.Bold)
                     rtxKonfiguration.SelectionTabs = New Integer() {5, 60, 230, 280, 355, 430}
                     rtxKonfiguration.AppendText(vbCrLf & My.Resources.dmnuKlokkespilprogrammer & vbCrLf)
@@ -720,7 +720,7 @@ Public Class frmForhandlerMenu
                         & My.Resources.dmnuLugeåbning & vbTab _
                         & My.Resources.dmnuVarighedExclLuger & vbCrLf)
                     rtxKonfiguration.SelectionFont = New System.Drawing.Font(rtxKonfiguration.Font, FontStyle.Regular)
-                    HoveddeloverskrifTxTude = True
+                    HoveddeloverskriftSkrevet = True
                 End If
 
                 TxT = vbTab & PubData.Klokkespil(KlokkespilNr).Programkode & vbTab & PubData.Klokkespil(KlokkespilNr).Programnavn _
