@@ -11,12 +11,12 @@ Public Class FrmKalenderKonkret
     Private iCalCalenderExist As Boolean
     Private iCalInsert As Boolean
 
-    Private Sub Gemdata()
+    Private Function Gemdata() As Boolean
         CheckMglOverførselKalender(HentNu.Date, False)
 
         ' Checks for overlapping programs from today to PubData.AntalMdr.TilDP2000 months ahead.
-        ' If the check fails, nothing is written.
-        If CheckOverlappendePgm(HentNu.Date, HentNu.Date.AddMonths(PubData.AntalMdr.TilDP2000)) = False Then Exit Sub
+        ' If the check fails, nothing is written and the result is False.
+        If CheckOverlappendePgm(HentNu.Date, HentNu.Date.AddMonths(PubData.AntalMdr.TilDP2000)) = False Then Exit Function
 
         ' When none of the three change dates is newer than the one recorded in PubData.Datoer,
         ' the user must confirm (default No) before writing.
@@ -24,7 +24,7 @@ Public Class FrmKalenderKonkret
             PubAktuelleDatoer.SidsteRettelseBrugerDp2000 <= PubData.Datoer.SidsteRettelseBrugerDp2000 And
             PubAktuelleDatoer.SidsteUpload <= PubData.Datoer.SidsteUpload Then
             If SkrivSpg(3013, "N", My.Resources.medd3013, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2, "", "", "", 0) = DialogResult.No Then
-                Exit Sub
+                Exit Function
             End If
         End If
 
@@ -36,8 +36,9 @@ Public Class FrmKalenderKonkret
         If SkrivMelnovik() = False Then
             SkrivFejl(3010, "E", My.Resources.medd3010, "", "", "")
         End If
+        Return True
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Within this form, Update() calls this routine and not Control.Update. It finishes any
@@ -216,7 +217,8 @@ Public Class FrmKalenderKonkret
                         objItem.BackColor = Color.Yellow
                     Catch ex As Exception
                         SkriviCallog(4202, "E", My.Resources.medd4202 & pgmnr, "", "", "", "")
-                        Exit Sub
+                        ticalLine = ticalFile.ReadLine()
+                        Continue While
                     End Try
                 End If
 
@@ -459,7 +461,7 @@ Public Class FrmKalenderKonkret
             If objItem.Index <> myindex Then
                 If (objItem.SubItems(0).Text = txtDatoFra.Text And
                     objItem.SubItems(1).Text = txtTid.Text And
-                    objItem.SubItems(2).Text & " " & objItem.SubItems(3).Text = cboProgrammer.Text) Then
+                    objItem.SubItems(2).Text & " " & objItem.SubItems(3).Text & " (" & objItem.SubItems(4).Text & ")" = cboProgrammer.Text) Then
                     SkrivFejl(2100, "N", My.Resources.medd2100, txtDatoFra.Text, "", "")
                     Me.txtDatoFra.Select()
                     Exit Sub
@@ -679,10 +681,10 @@ Public Class FrmKalenderKonkret
 
     Private Sub Upload_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnUpload.Click
         ' Order matters: the rows go to PubData, then the change is logged, then the configuration
-        ' is written, then uploaded. The upload runs even when Gemdata returned early.
+        ' is written, then uploaded. When Gemdata writes nothing, the form stays open.
         Update()
         RegistrerRettelse(PubLogonNiveau, Me.Text)                              ' Gem evt. rettelse
-        Gemdata()
+        If Not Gemdata() Then Exit Sub
         frmControl.Upload()
         Me.Close()
     End Sub
@@ -702,10 +704,10 @@ Public Class FrmKalenderKonkret
     End Sub
 
     Private Sub BtnGem_Click(sender As Object, e As EventArgs) Handles BtnGem.Click
-        ' Same as Upload but without the upload. The form closes even when Gemdata returned early.
+        ' Same as Upload but without the upload.
         Update()
         RegistrerRettelse(PubLogonNiveau, Me.Text)                              ' Gem evt. rettelse
-        Gemdata()
+        If Not Gemdata() Then Exit Sub
         Me.Close()
     End Sub
 

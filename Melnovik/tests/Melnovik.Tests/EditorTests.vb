@@ -396,4 +396,28 @@ Public Class EditorTests
         Assert.Equal({"Kapel", "Kapellet", "Kirke2", "Standard"}, Directory.GetDirectories(Mappe).Select(Function(M) Path.GetFileName(M)).OrderBy(Function(M) M).ToArray())
     End Sub
 
+    ' FrmKalenderKonkret: en linje med samme dato, tid og program afvises, og Gem med overlap
+    ' lader vinduet stå, til overlappet er rettet.
+    <Fact>
+    Public Sub KonkreteDatoer_DobbeltLinjeAfvises_OverlapGemmesIkke()
+        PubData.Ringeprogram = {New StructProgram With {.Programkode = "P001", .Programnavn = "Ringning", .Varighed = 60000,
+                                .ProgramFunktion = {New StructProgramFunktion With {.Funktion = "B1"}}}}
+        Dim F = Aaben(Of FrmKalenderKonkret)()
+        For Each Tid In {"10:00:00", "10:00:00", "10:00:30"}
+            F.btnAdd.PerformClick()
+            F.txtDatoFra.Text = Dato2ShortDateString(HentNu())
+            F.txtTid.Text = Tid
+            F.OK_Button.PerformClick()
+        Next
+        Assert.Equal(2, F.livProgrammer.Items.Count)
+        F.BtnGem.PerformClick()
+        Assert.Equal({2100, 3015}, Meddelelser)
+        Assert.False(F.IsDisposed)
+
+        F.btnDelete.PerformClick()
+        F.BtnGem.PerformClick()
+        Assert.True(F.IsDisposed)
+        Assert.Equal("P001", PubData.KonkretDatoprogram.Single().Programkode)
+    End Sub
+
 End Class
