@@ -432,25 +432,25 @@ Partial Public Class frmTimeslag
     End Sub
 
     Private Sub txtNavn00_Leave(sender As Object, e As EventArgs) Handles txtNavn00.Leave
-        txtNavn00.Text = FormatInputTal(txtNavn00.Text, 0)
+        txtNavn00.Text = FormatInputString(txtNavn00.Text)
     End Sub
 
     ''' <summary>
     ''' On the older type, the 45-minute name is a copy of the 15-minute name.
     ''' </summary>
     Private Sub txtNavn15_Leave(sender As Object, e As EventArgs) Handles txtNavn15.Leave
-        txtNavn15.Text = FormatInputTal(txtNavn15.Text, 0)
+        txtNavn15.Text = FormatInputString(txtNavn15.Text)
         If Not (PubData.DataIndhold.TimeslagType) Then
             txtNavn45.Text = txtNavn15.Text
         End If
     End Sub
 
     Private Sub txtNavn30_Leave(sender As Object, e As EventArgs) Handles txtNavn30.Leave
-        txtNavn30.Text = FormatInputTal(txtNavn30.Text, 0)
+        txtNavn30.Text = FormatInputString(txtNavn30.Text)
     End Sub
 
     Private Sub txtNavn45_Leave(sender As Object, e As EventArgs) Handles txtNavn45.Leave
-        txtNavn45.Text = FormatInputTal(txtNavn45.Text, 0)
+        txtNavn45.Text = FormatInputString(txtNavn45.Text)
     End Sub
 
     Private Sub Sub_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown

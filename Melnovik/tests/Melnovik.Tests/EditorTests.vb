@@ -420,4 +420,19 @@ Public Class EditorTests
         Assert.Equal("P001", PubData.KonkretDatoprogram.Single().Programkode)
     End Sub
 
+    ' frmTimeslag: navnene gemmes, som de er skrevet, også når de ligner tal.
+    <Fact>
+    Public Sub Timeslag_NavneGemmesSomSkrevet()
+        Dim F = Aaben(Of frmTimeslag)()
+        F.cboTimeslagFindes.Text = Melnovik.My.Resources.genJa
+        For Each Puls In {F.txtKvarterslagPuls00, F.txtKvarterslagPuls15, F.txtKvarterslagPuls30, F.txtKvarterslagPuls45,
+                          F.txtTimeslagPuls00, F.txtTimeslagPuls15, F.txtTimeslagPuls30, F.txtTimeslagPuls45}
+            Puls.Text = "100"
+        Next
+        F.txtNavn00.Select()
+        F.txtNavn00.Text = "00"
+        F.OK_Button.PerformClick()
+        Assert.Equal("00", PubData.GetFunktionsnavn("H00"))
+    End Sub
+
 End Class
