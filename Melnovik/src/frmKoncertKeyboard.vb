@@ -208,7 +208,7 @@ Public Class frmKoncertKeyboard
             End Try
             lbLydenheder.Items.Add(My.Resources.konkPCTastatur)
             If PubData.HW.PLNOTE Then
-                Kommando = "PLNOTN" : Debug.Print(String.Format("Line {0} frmKoncertKeyboard kommando = PLNOTE", New StackTrace(New StackFrame(True)).GetFrame(0).GetFileLineNumber()))
+                Kommando = "PLNOTE" : Debug.Print(String.Format("Line {0} frmKoncertKeyboard kommando = PLNOTE", New StackTrace(New StackFrame(True)).GetFrame(0).GetFileLineNumber()))
             Else
                 Kommando = "PLNOTN"
             End If

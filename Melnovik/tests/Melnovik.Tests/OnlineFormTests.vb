@@ -200,6 +200,29 @@ Public Class OnlineFormTests
     End Sub
 
     <Fact>
+    Public Sub KoncertKeyboard_PCTastaturSenderNodenSomPLNOTE()
+        ForbindOgSend()
+        F.KoncertStartToolStripMenuItem.PerformClick()
+        Koer()
+        Handlinger.Enqueue(Sub(D)
+                               Dim K = CType(D, frmKoncertKeyboard)
+                               K.rbSpilKlokkermedVisning.Checked = True
+                               K.lbLydenheder.SelectedIndex = K.lbLydenheder.Items.Count - 1
+                               K.btnSpil.PerformClick()
+                               K.IndlaegNodetryk(60)
+                               ' Timer1 sender noden til køen inden for et sekund.
+                               Dim Til = Date.Now.AddSeconds(1)
+                               Vent(Function() Date.Now > Til)
+                               K.btnLuk.PerformClick()
+                               K.btnLuk.PerformClick()
+                           End Sub)
+        F.KoncertSpilFrakeyboardToolStripMenuItem.PerformClick()
+        F.KoncertStopToolStripMenuItem.PerformClick()
+        Koer()
+        Assert.Matches("PLNOTE AN50\s+\S+ \S+ PLSTRT 0", Log())
+    End Sub
+
+    <Fact>
     Public Sub Nodetest_UdenNoder_3322()
         ForbindOgSend()
         PubData.AFunktion = {}
