@@ -41,6 +41,7 @@ Partial Class frmCOMportnr
         'OK_Button
         '
         resources.ApplyResources(Me.OK_Button, "OK_Button")
+        Me.OK_Button.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.OK_Button.Name = "OK_Button"
         '
         'Cancel_Button
