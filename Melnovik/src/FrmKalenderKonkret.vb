@@ -200,14 +200,19 @@ Public Class FrmKalenderKonkret
                 objItem.SubItems.Add(Tid)
                 objItem.SubItems.Add(pgmnr)
                 If pgmnr.StartsWith("C") Then
-                    ' Chime codes are looked up outside the Try, so an exception there goes on to
-                    ' Load.
-                    pgmindex = PubData.GetKlokkespilIndex(pgmnr)
-                    objItem.SubItems.Add(PubData.Klokkespil(pgmindex).Programnavn)
-                    objItem.SubItems.Add(MSek2HmsEdit(PubData.Klokkespil(pgmindex).Varighed))
-                    ' Imported rows are shown in bold, and imported ring programs also get a
-                    ' yellow background, so they stand out from stored entries.
-                    objItem.Font = New Font(objItem.Font, FontStyle.Bold)
+                    ' An unknown code is logged, and only its own line is skipped.
+                    Try
+                        pgmindex = PubData.GetKlokkespilIndex(pgmnr)
+                        objItem.SubItems.Add(PubData.Klokkespil(pgmindex).Programnavn)
+                        objItem.SubItems.Add(MSek2HmsEdit(PubData.Klokkespil(pgmindex).Varighed))
+                        ' Imported rows are shown in bold, and imported ring programs also get a
+                        ' yellow background, so they stand out from stored entries.
+                        objItem.Font = New Font(objItem.Font, FontStyle.Bold)
+                    Catch ex As Exception
+                        SkriviCallog(4202, "E", My.Resources.medd4202 & pgmnr, "", "", "", "")
+                        ticalLine = ticalFile.ReadLine()
+                        Continue While
+                    End Try
                 Else
                     Try
                         pgmindex = PubData.GetProgramIndex(pgmnr)

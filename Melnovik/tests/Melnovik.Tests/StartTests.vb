@@ -93,7 +93,7 @@ Public Class StartTests
     <Fact>
     Public Sub Start_MedICalFil_KonkreteDatoerHenterDatoerne_UkendtProgramIICalloggen()
         SkrivIni()
-        File.WriteAllText(Path.Combine(Mappe, "Data", "Kirke", "iCal.txt"), "20301224T160000 P001" & vbCrLf & "20301225T100000 P099" & vbCrLf & "20301231T230000 P002" & vbCrLf)
+        File.WriteAllText(Path.Combine(Mappe, "Data", "Kirke", "iCal.txt"), "20301224T160000 P001" & vbCrLf & "20301225T100000 P099" & vbCrLf & "20301226T100000 C099" & vbCrLf & "20301231T230000 P002" & vbCrLf)
         Start()
         Using K As New FrmKalenderKonkret
             K.Show()
