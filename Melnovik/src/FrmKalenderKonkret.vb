@@ -199,33 +199,27 @@ Public Class FrmKalenderKonkret
                 objItem.Text = Dato
                 objItem.SubItems.Add(Tid)
                 objItem.SubItems.Add(pgmnr)
-                If pgmnr.StartsWith("C") Then
-                    ' An unknown code is logged, and only its own line is skipped.
-                    Try
+                ' An unknown code is logged, and only its own line is skipped.
+                Try
+                    If pgmnr.StartsWith("C") Then
                         pgmindex = PubData.GetKlokkespilIndex(pgmnr)
                         objItem.SubItems.Add(PubData.Klokkespil(pgmindex).Programnavn)
                         objItem.SubItems.Add(MSek2HmsEdit(PubData.Klokkespil(pgmindex).Varighed))
                         ' Imported rows are shown in bold, and imported ring programs also get a
                         ' yellow background, so they stand out from stored entries.
                         objItem.Font = New Font(objItem.Font, FontStyle.Bold)
-                    Catch ex As Exception
-                        SkriviCallog(4202, "E", My.Resources.medd4202 & pgmnr, "", "", "", "")
-                        ticalLine = ticalFile.ReadLine()
-                        Continue While
-                    End Try
-                Else
-                    Try
+                    Else
                         pgmindex = PubData.GetProgramIndex(pgmnr)
                         objItem.SubItems.Add(PubData.Ringeprogram(pgmindex).Programnavn)
                         objItem.SubItems.Add(MSek2HmsEdit(PubData.Ringeprogram(pgmindex).Varighed))
                         objItem.Font = New Font(objItem.Font, FontStyle.Bold)
                         objItem.BackColor = Color.Yellow
-                    Catch ex As Exception
-                        SkriviCallog(4202, "E", My.Resources.medd4202 & pgmnr, "", "", "", "")
-                        ticalLine = ticalFile.ReadLine()
-                        Continue While
-                    End Try
-                End If
+                    End If
+                Catch ex As Exception
+                    SkriviCallog(4202, "E", My.Resources.medd4202 & pgmnr, "", "", "", "")
+                    ticalLine = ticalFile.ReadLine()
+                    Continue While
+                End Try
 
                 Dim strkey As String = Dato & Tid & pgmnr
 
